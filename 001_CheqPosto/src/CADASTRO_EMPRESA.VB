@@ -550,4 +550,9 @@ TrataErro:
 			End If
 		End If
 	End Sub
+
+	Private Sub cadastro_empresa_KeyDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyEventArgs)
+		TeclaEscape(eventArgs, lOpcao <> 0, AddressOf cmd_cancelar_Click, AddressOf cmd_sair_Click)
+	End Sub
+
 End Class

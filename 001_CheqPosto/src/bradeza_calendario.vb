@@ -79,7 +79,7 @@ Friend Class bradeza_calendario
         'lFoo é a quantidade de cel em vazio que tenho pela frente. tb seria equivalente a: WeekDay(MFCPrimeiroDia) - 1
 		Do While Month(lPrimeiroDia) = Month(lData)
 			lFoo = lFoo + 1
-			cmd_dia(lFoo).Text = CStr(Day(lPrimeiroDia))
+			cmd_dia(lFoo).Text = CStr(DateAndTime.Day(lPrimeiroDia))
 			cmd_dia(lFoo).Enabled = True
 			' Adds one day through the OLE Automation date value.
 			lPrimeiroDia = System.DateTime.FromOADate(lPrimeiroDia.ToOADate() + 1)
@@ -177,6 +177,11 @@ Friend Class bradeza_calendario
 		End If
 	End Sub
 	
+	Private Sub cbo_ano_KeyUp(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyEventArgs)
+		' A key may have changed the year chosen, so the month shown is rebuilt.
+		Call MontaCalendario()
+	End Sub
+	
 	Private Sub cbo_ano_Leave(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cbo_ano.Leave
 	End Sub
 	
@@ -192,6 +197,11 @@ Friend Class bradeza_calendario
 		If KeyAscii = 0 Then
 			eventArgs.Handled = True
 		End If
+	End Sub
+	
+	Private Sub cbo_mes_KeyUp(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyEventArgs)
+		' A key may have changed the month chosen, so the month shown is rebuilt.
+		Call MontaCalendario()
 	End Sub
 	
 	Private Sub cbo_mes_Leave(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cbo_mes.Leave

@@ -26,19 +26,17 @@ Partial Friend Class cadastroCliente
 
                         'incluir na tabela ENDERECO
                         If Not Endereco.Incluir Then
-                            ' In these MessageBox calls, 0 is MessageBoxButtons.OK, 48 is
-                            ' MessageBoxIcon.Exclamation and 16 is MessageBoxIcon.Hand.
-                            MessageBox.Show("Erro ao incluir o endereço.", "Erro de Integridade!", 0, 48)
+                            MessageBox.Show("Erro ao incluir o endereço.", "Erro de Integridade!", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                         End If
 
                         'incluir na tabela PESSOAFISICA OU PESSOAJURIRIDICA
                         If Pessoa.Tipo = 1 Then
                             If Not PessoaFisica.Incluir Then
-                                MessageBox.Show("Erro ao incluir pessoa física.", "Erro de Integridade!", 0, 48)
+                                MessageBox.Show("Erro ao incluir pessoa física.", "Erro de Integridade!", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                             End If
                         Else
                             If Not PessoaJuridica.Incluir Then
-                                MessageBox.Show("Erro ao incluir pessoa juridica.", "Erro de Integridade!", 0, 48)
+                                MessageBox.Show("Erro ao incluir pessoa juridica.", "Erro de Integridade!", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                             End If
                         End If
 
@@ -58,11 +56,11 @@ Partial Friend Class cadastroCliente
                         'alterar na tabela ENDERECO
                         If lOrdemEndereco = 0 Then
                             If Not Endereco.Incluir Then
-                                MessageBox.Show("Erro ao incluir o endereço.", "Erro de Integridade!", 0, 48)
+                                MessageBox.Show("Erro ao incluir o endereço.", "Erro de Integridade!", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                             End If
                         Else
                             If Not Endereco.Alterar(lCodigo, lOrdemEndereco) Then
-                                MessageBox.Show("Erro ao alterar endereço.", "Erro de Integridade!", 0, 48)
+                                MessageBox.Show("Erro ao alterar endereço.", "Erro de Integridade!", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                             End If
                         End If
 
@@ -70,27 +68,27 @@ Partial Friend Class cadastroCliente
                         If lTipoPessoa = Pessoa.Tipo Then
                             If Pessoa.Tipo = 1 Then
                                 If Not PessoaFisica.Alterar(Pessoa.Codigo) Then
-                                    MessageBox.Show("Erro ao alterar pessoa física.", "Erro de Integridade!", 0, 48)
+                                    MessageBox.Show("Erro ao alterar pessoa física.", "Erro de Integridade!", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                                 End If
                             Else
                                 If Not PessoaJuridica.Alterar(Pessoa.Codigo) Then
-                                    MessageBox.Show("Erro ao alterar pessoa juridica.", "Erro de Integridade!", 0, 48)
+                                    MessageBox.Show("Erro ao alterar pessoa juridica.", "Erro de Integridade!", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                                 End If
                             End If
                         Else 'pessoa fisica passou a ser juridica e vice-versa
                             If lTipoPessoa = 1 Then 'Pessoa Anterior Fisica
                                 If Not PessoaFisica.Excluir(Pessoa.Codigo) Then
-                                    MessageBox.Show("Erro ao excluir pessoa física.", "Erro de Integridade!", 0, 48)
+                                    MessageBox.Show("Erro ao excluir pessoa física.", "Erro de Integridade!", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                                 End If
                                 If Not PessoaJuridica.Incluir Then
-                                    MessageBox.Show("Erro ao incluir pessoa juridica.", "Erro de Integridade!", 0, 48)
+                                    MessageBox.Show("Erro ao incluir pessoa juridica.", "Erro de Integridade!", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                                 End If
                             Else
                                 If Not PessoaJuridica.Excluir(Pessoa.Codigo) Then
-                                    MessageBox.Show("Erro ao excluir pessoa jurídica.", "Erro de Integridade!", 0, 48)
+                                    MessageBox.Show("Erro ao excluir pessoa jurídica.", "Erro de Integridade!", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                                 End If
                                 If Not PessoaFisica.Incluir Then
-                                    MessageBox.Show("Erro ao incluir pessoa física.", "Erro de Integridade!", 0, 48)
+                                    MessageBox.Show("Erro ao incluir pessoa física.", "Erro de Integridade!", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                                 End If
                             End If
                         End If
@@ -102,7 +100,7 @@ Partial Friend Class cadastroCliente
                         GravaReferencia()
 
                     Else
-                        MessageBox.Show("Não foi possível alterar este registro!", "Erro de Verificação!", 0, 16)
+                        MessageBox.Show("Não foi possível alterar este registro!", "Erro de Verificação!", MessageBoxButtons.OK, MessageBoxIcon.Hand)
                     End If
                 End If
                 ' Resetting lOpcao to 0 is what lets Finally reload the saved record. If
@@ -124,7 +122,7 @@ Partial Friend Class cadastroCliente
                     BtnNovo.Focus()
                 Else
                     LimpaTela()
-                    MessageBox.Show("Não foi possível localizar este registro!", "Erro de Integridade!", 0, 48)
+                    MessageBox.Show("Não foi possível localizar este registro!", "Erro de Integridade!", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                 End If
             End If
         End Try
@@ -796,5 +794,9 @@ Partial Friend Class cadastroCliente
         End If
     End Sub
 
+
+    Private Sub cadastroCliente_KeyDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+        TeclaEscape(eventArgs, lOpcao <> 0, AddressOf btnCancelar_Click, AddressOf btnSair_Click)
+    End Sub
 
 End Class

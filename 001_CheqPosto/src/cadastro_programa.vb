@@ -529,4 +529,8 @@ trataErro:
         End If
     End Sub
 
+    Private Sub cadastro_programa_KeyDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyEventArgs)
+        TeclaEscape(eventArgs, lOpcao <> 0, AddressOf cmd_cancelar_Click, AddressOf cmd_sair_Click)
+    End Sub
+
 End Class

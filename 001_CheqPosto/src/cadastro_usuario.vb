@@ -475,4 +475,9 @@ LocalErr:
             cbo_nivel_acesso.Focus()
         End If
     End Sub
+
+    Private Sub cadastro_usuario_KeyDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyEventArgs)
+        TeclaEscape(eventArgs, lOpcao <> 0, AddressOf cmd_cancelar_Click, AddressOf cmd_sair_Click)
+    End Sub
+
 End Class

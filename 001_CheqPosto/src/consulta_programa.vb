@@ -353,4 +353,9 @@ Trata_Erro:
             cmd_sair_Click(cmd_sair, New System.EventArgs())
         End If
     End Sub
+
+	Private Sub consulta_programa_KeyDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyEventArgs)
+		TeclaEscape(eventArgs, False, Nothing, AddressOf cmd_sair_Click)
+	End Sub
+
 End Class

@@ -8,8 +8,8 @@ Imports Scripting
 Module sgp_variaveis_globais
 
     Public Declare Function SystemParametersInfo Lib "User32" Alias "SystemParametersInfoA" (ByVal uAction As Integer, ByVal uParam As Integer, ByRef lpvParam As String, ByVal fuWinIni As Integer) As Integer
-    Public Declare Function WritePrivateProfileString Lib "kernel32" Alias "WritePrivateProfileStringA" (ByRef lpApplicationName As String, ByRef lpKeyName As String, ByRef lpString As String, ByRef lpFileName As String) As Integer
-    Public Declare Function GetPrivateProfileString Lib "kernel32" Alias "GetPrivateProfileStringA" (ByRef lpApplicationName As String, ByRef lpKeyName As String, ByRef lpDefault As String, ByRef lpReturnedString As String, ByVal nSize As Integer, ByRef lpFileName As String) As Integer
+    Public Declare Function WritePrivateProfileString Lib "kernel32" Alias "WritePrivateProfileStringA" (ByVal lpApplicationName As String, ByVal lpKeyName As String, ByVal lpString As String, ByVal lpFileName As String) As Integer
+    Public Declare Function GetPrivateProfileString Lib "kernel32" Alias "GetPrivateProfileStringA" (ByVal lpApplicationName As String, ByVal lpKeyName As String, ByVal lpDefault As String, ByVal lpReturnedString As String, ByVal nSize As Integer, ByVal lpFileName As String) As Integer
     Public Declare Function GetLogicalDrives Lib "kernel32" () As Integer
     Public Declare Function SendMessageLong Lib "User32" Alias "SendMessageA" (ByVal hwnd As Integer, ByVal wMsg As Integer, ByVal wParam As Integer, ByVal lParam As Integer) As Integer
     Public ConectarSGP As New CadastroDLL.CConexao   'Objeto de conexao DLLCadastro
@@ -99,6 +99,20 @@ Module sgp_variaveis_globais
 
     Public Const ASC_0 As Short = 48 ' Número zero
     Public Const ASC_9 As Short = 57 ' Número nove
+
+    ''' <summary>
+    ''' Escape on a screen: cancels the record being edited (pEditando) and otherwise leaves the
+    ''' screen, through the screen's own Cancelar and Sair handlers.
+    ''' </summary>
+    Public Sub TeclaEscape(ByVal pTecla As System.Windows.Forms.KeyEventArgs, ByVal pEditando As Boolean, ByVal pCancelar As EventHandler, ByVal pSair As EventHandler)
+        If pTecla.KeyCode = System.Windows.Forms.Keys.Escape Then
+            If pEditando Then
+                pCancelar(Nothing, EventArgs.Empty)
+            Else
+                pSair(Nothing, EventArgs.Empty)
+            End If
+        End If
+    End Sub
 
     Public Function ReadINI(ByRef Section As String, ByRef Key As String, ByRef FileName As String) As String
         Dim Result As String

@@ -309,4 +309,8 @@ TrataErro:
 		End If
     End Sub
 
+	Private Sub cadastro_situacao_cheque_devolvido_KeyDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyEventArgs)
+		TeclaEscape(eventArgs, lOpcao <> 0, AddressOf cmd_cancelar_Click, AddressOf cmd_sair_Click)
+	End Sub
+
 End Class

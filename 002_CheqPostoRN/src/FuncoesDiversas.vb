@@ -99,6 +99,57 @@ Module FuncoesDiversas
 
     End Function
 
+    ''' <summary>
+    ''' A command on gConn with pValores bound to its ? marks, in their order.
+    ''' </summary>
+    Public Function ComandoParametros(ByVal pSQL As String, ByVal ParamArray pValores() As Object) As OleDbCommand
+        ComandoParametros = New OleDbCommand(pSQL, gConn)
+        For Each xValor As Object In pValores
+            ComandoParametros.Parameters.AddWithValue("?", xValor)
+        Next
+    End Function
+
+    ''' <summary>
+    ''' Runs pComando and disposes it; True when a row was affected. On failure the error is
+    ''' shown under pRotina and False is returned.
+    ''' </summary>
+    Public Function ExecutaComando(ByVal pComando As OleDbCommand, ByVal pRotina As String) As Boolean
+        Dim lRetorno As Boolean = False
+
+        Try
+            lRetorno = pComando.ExecuteNonQuery() > 0
+        Catch
+            MessageBox.Show(Err.Description, "Erro: " & pRotina, MessageBoxButtons.OK, MessageBoxIcon.Error)
+        Finally
+            pComando.Dispose()
+        End Try
+
+        Return lRetorno
+    End Function
+
+    ''' <summary>
+    ''' The Total column of the one row that pComando reads (a COUNT or a SUM); 0 when it is Null.
+    ''' pComando is disposed. On failure the error is shown under pRotina and 0 is returned.
+    ''' </summary>
+    Public Function LeTotal(ByVal pComando As OleDbCommand, ByVal pRotina As String) As Decimal
+        Dim lTotal As Decimal = 0
+        Dim drTotal As OleDbDataReader
+
+        Try
+            drTotal = pComando.ExecuteReader()
+            If drTotal.Read() AndAlso Not IsDBNull(drTotal("Total")) Then
+                lTotal = drTotal("Total")
+            End If
+            drTotal.Close()
+        Catch
+            MessageBox.Show(Err.Description, "Erro: " & pRotina, MessageBoxButtons.OK, MessageBoxIcon.Error)
+        Finally
+            pComando.Dispose()
+        End Try
+
+        Return lTotal
+    End Function
+
     Public Declare Function WritePrivateProfileString Lib "kernel32" Alias "WritePrivateProfileStringA" (ByVal lpApplicationName As String, ByVal lpKeyName As String, ByVal lpString As String, ByVal lpFileName As String) As Integer
     Public Declare Function GetPrivateProfileString Lib "kernel32" Alias "GetPrivateProfileStringA" (ByVal lpApplicationName As String, ByVal lpKeyName As String, ByVal lpDefault As String, ByVal lpReturnedString As String, ByVal nSize As Integer, ByVal lpFileName As String) As Integer
 

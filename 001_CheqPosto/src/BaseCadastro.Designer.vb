@@ -1,6 +1,6 @@
 Option Strict Off
 Option Explicit On
-Partial Class CadastroEstadoCivil
+Partial Class BaseCadastro
 #Region "Windows Form Designer generated code "
 	Public Sub New()
 		MyBase.New()
@@ -42,7 +42,7 @@ Partial Class CadastroEstadoCivil
 	'Do not modify it using the code editor.
 	<System.Diagnostics.DebuggerStepThrough()> Private Sub InitializeComponent()
         Me.components = New System.ComponentModel.Container
-        Dim resources As System.Resources.ResourceManager = New System.Resources.ResourceManager(GetType(CadastroEstadoCivil))
+        Dim resources As System.Resources.ResourceManager = New System.Resources.ResourceManager(GetType(BaseCadastro))
         Me.ToolTip1 = New System.Windows.Forms.ToolTip(Me.components)
         Me.btnNovo = New System.Windows.Forms.Button
         Me.btnAlterar = New System.Windows.Forms.Button
@@ -339,7 +339,7 @@ Partial Class CadastroEstadoCivil
         Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)
         Me.KeyPreview = True
         Me.Location = New System.Drawing.Point(42, 221)
-        Me.Name = "CadastroEstadoCivil"
+        Me.Name = "BaseCadastro"
         Me.StartPosition = System.Windows.Forms.FormStartPosition.Manual
         Me.Text = "Cadastro de Estado Civil"
         Me.frm_dados.ResumeLayout(False)

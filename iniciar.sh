@@ -1,0 +1,18 @@
+#!/usr/bin/env bash
+# Inicia o CheqPosto: compila, cria o arquivo de configuração que o programa lê como
+# c:\CheqPosto.ini (aqui /CheqPosto.ini), a pasta de dados e o banco quando faltam, e abre o
+# programa no Mono, em português do Brasil.
+set -euo pipefail
+raiz="$(cd "$(dirname "$0")" && pwd)"
+
+dotnet build "$raiz/CheqPosto.sln" -c Release -nologo -v quiet
+
+ini=/CheqPosto.ini
+[ -f "$ini" ] || cp "$raiz/001_CheqPosto/dados/CheqPosto.ini" "$ini"
+pasta="$(sed -n 's/^Diretorio BD=//p' "$ini" | tr -d '\r')"
+banco="$(sed -n 's/^Nome do Banco de Dados=//p' "$ini" | tr -d '\r')"
+mkdir -p "$pasta"
+[ -f "$pasta$banco" ] || sqlite3 "$pasta$banco" < "$raiz/001_CheqPosto/dados/CheqPosto.sql"
+
+export LANG=pt_BR.UTF-8
+exec mono "$raiz/001_CheqPosto/src/bin/Release/net48/CheqPosto.exe" "$@"
