@@ -131,7 +131,7 @@
         Me.cmd_novo.Cursor = System.Windows.Forms.Cursors.Default
         Me.cmd_novo.Image = CType(resources.GetObject("cmd_novo.Image"), System.Drawing.Image)
         Me.cmd_novo.ImageAlign = System.Drawing.ContentAlignment.MiddleCenter
-        Me.cmd_novo.Location = New System.Drawing.Point(311, 12)
+        Me.cmd_novo.Location = New System.Drawing.Point(250, 484)
         Me.cmd_novo.Name = "cmd_novo"
         Me.cmd_novo.RightToLeft = System.Windows.Forms.RightToLeft.No
         Me.cmd_novo.Size = New System.Drawing.Size(55, 55)
@@ -144,7 +144,7 @@
         Me.cmd_alterar.Cursor = System.Windows.Forms.Cursors.Default
         Me.cmd_alterar.Image = CType(resources.GetObject("cmd_alterar.Image"), System.Drawing.Image)
         Me.cmd_alterar.ImageAlign = System.Drawing.ContentAlignment.MiddleCenter
-        Me.cmd_alterar.Location = New System.Drawing.Point(191, 12)
+        Me.cmd_alterar.Location = New System.Drawing.Point(310, 484)
         Me.cmd_alterar.Name = "cmd_alterar"
         Me.cmd_alterar.RightToLeft = System.Windows.Forms.RightToLeft.No
         Me.cmd_alterar.Size = New System.Drawing.Size(55, 55)
@@ -157,7 +157,7 @@
         Me.cmd_excluir.Cursor = System.Windows.Forms.Cursors.Default
         Me.cmd_excluir.Image = CType(resources.GetObject("cmd_excluir.Image"), System.Drawing.Image)
         Me.cmd_excluir.ImageAlign = System.Drawing.ContentAlignment.MiddleCenter
-        Me.cmd_excluir.Location = New System.Drawing.Point(248, 12)
+        Me.cmd_excluir.Location = New System.Drawing.Point(370, 484)
         Me.cmd_excluir.Name = "cmd_excluir"
         Me.cmd_excluir.RightToLeft = System.Windows.Forms.RightToLeft.No
         Me.cmd_excluir.Size = New System.Drawing.Size(55, 55)
@@ -170,7 +170,7 @@
         Me.cmd_sair.Cursor = System.Windows.Forms.Cursors.Default
         Me.cmd_sair.Image = CType(resources.GetObject("cmd_sair.Image"), System.Drawing.Image)
         Me.cmd_sair.ImageAlign = System.Drawing.ContentAlignment.MiddleCenter
-        Me.cmd_sair.Location = New System.Drawing.Point(495, 12)
+        Me.cmd_sair.Location = New System.Drawing.Point(495, 484)
         Me.cmd_sair.Name = "cmd_sair"
         Me.cmd_sair.RightToLeft = System.Windows.Forms.RightToLeft.No
         Me.cmd_sair.Size = New System.Drawing.Size(55, 55)
@@ -232,13 +232,7 @@
         'frm_move
         '
         Me.frm_move.BackColor = System.Drawing.SystemColors.Control
-        Me.frm_move.Controls.Add(Me.cmd_cancelar)
-        Me.frm_move.Controls.Add(Me.cmd_ok)
-        Me.frm_move.Controls.Add(Me.cmd_excluir)
-        Me.frm_move.Controls.Add(Me.cmd_alterar)
-        Me.frm_move.Controls.Add(Me.cmd_sair)
         Me.frm_move.Controls.Add(Me.cmd_primeiro)
-        Me.frm_move.Controls.Add(Me.cmd_novo)
         Me.frm_move.Controls.Add(Me.cmd_proximo)
         Me.frm_move.Controls.Add(Me.cmd_anterior)
         Me.frm_move.Controls.Add(Me.cmd_ultimo)
@@ -248,7 +242,7 @@
         Me.frm_move.Name = "frm_move"
         Me.frm_move.Padding = New System.Windows.Forms.Padding(0)
         Me.frm_move.RightToLeft = System.Windows.Forms.RightToLeft.No
-        Me.frm_move.Size = New System.Drawing.Size(560, 74)
+        Me.frm_move.Size = New System.Drawing.Size(245, 74)
         Me.frm_move.TabIndex = 8
         Me.frm_move.TabStop = False
         '
@@ -258,7 +252,7 @@
         Me.cmd_cancelar.Cursor = System.Windows.Forms.Cursors.Default
         Me.cmd_cancelar.Image = CType(resources.GetObject("cmd_cancelar.Image"), System.Drawing.Image)
         Me.cmd_cancelar.ImageAlign = System.Drawing.ContentAlignment.MiddleCenter
-        Me.cmd_cancelar.Location = New System.Drawing.Point(433, 12)
+        Me.cmd_cancelar.Location = New System.Drawing.Point(70, 484)
         Me.cmd_cancelar.Name = "cmd_cancelar"
         Me.cmd_cancelar.RightToLeft = System.Windows.Forms.RightToLeft.No
         Me.cmd_cancelar.Size = New System.Drawing.Size(55, 55)
@@ -271,7 +265,7 @@
         Me.cmd_ok.Cursor = System.Windows.Forms.Cursors.Default
         Me.cmd_ok.Image = CType(resources.GetObject("cmd_ok.Image"), System.Drawing.Image)
         Me.cmd_ok.ImageAlign = System.Drawing.ContentAlignment.MiddleCenter
-        Me.cmd_ok.Location = New System.Drawing.Point(372, 12)
+        Me.cmd_ok.Location = New System.Drawing.Point(7, 484)
         Me.cmd_ok.Name = "cmd_ok"
         Me.cmd_ok.RightToLeft = System.Windows.Forms.RightToLeft.No
         Me.cmd_ok.Size = New System.Drawing.Size(55, 55)
@@ -306,11 +300,18 @@
         Me.ClientSize = New System.Drawing.Size(561, 547)
         Me.Controls.Add(Me.dgDados)
         Me.Controls.Add(Me.frm_dados)
+        Me.Controls.Add(Me.cmd_ok)
+        Me.Controls.Add(Me.cmd_cancelar)
+        Me.Controls.Add(Me.cmd_novo)
+        Me.Controls.Add(Me.cmd_alterar)
+        Me.Controls.Add(Me.cmd_excluir)
+        Me.Controls.Add(Me.cmd_sair)
         Me.Controls.Add(Me.frm_move)
         Me.Cursor = System.Windows.Forms.Cursors.Default
         Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)
         Me.MaximizeBox = False
         Me.MinimizeBox = False
+        Me.KeyPreview = True
         Me.Name = "cadastro_banco"
         Me.RightToLeft = System.Windows.Forms.RightToLeft.No
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen

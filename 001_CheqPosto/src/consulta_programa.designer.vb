@@ -165,6 +165,7 @@ Partial Friend Class consulta_programa
         Me.Controls.Add(Me.cbo_campo)
         Me.Controls.Add(Me.Frame1)
         Me.Cursor = System.Windows.Forms.Cursors.Default
+        Me.KeyPreview = True
         Me.Name = "consulta_programa"
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         Me.Text = "Consulta a Programa"

@@ -137,6 +137,10 @@ Partial Friend Class frm_cadastro
         lFlagCadastro = 1
         Call LeCheqPostoCadastroIni()
         ChamaPrograma()
+        ' Called by the launching system, CheqPosto ends when that program is closed.
+        If lChamadaAutomatica Then
+            Call Finaliza()
+        End If
     End Sub
 
     Private Sub ChamaPrograma()
@@ -218,7 +222,7 @@ Partial Friend Class frm_cadastro
             connSGP = New OleDbConnection(gConnectionString)
         ElseIf bdMySql = True Then
             gConnectionString = "Provider=MySQLProv;Data Source=CheqPosto;User Id=root;Password="
-            gConnectionString = "Provider=MySQLProv;SERVER=10.0.0.2;DATABASE=CheqPosto;UID=root;PASSWORD=;"
+            gConnectionString = "Provider=MySQLProv;SERVER=" & gIP & ";DATABASE=CheqPosto;UID=root;PASSWORD=;"
             connSGP = New OleDbConnection(gConnectionString)
         ElseIf bdSqlServer = True Then
             gConnectionString = "PROVIDER=SQLOLEDB.1;DATA SOURCE=" & gNomeBancoDados & _

@@ -131,7 +131,7 @@
         Me.cmd_sair.BackColor = System.Drawing.SystemColors.Control
         Me.cmd_sair.Cursor = System.Windows.Forms.Cursors.Default
         Me.cmd_sair.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.cmd_sair.Location = New System.Drawing.Point(376, 384)
+        Me.cmd_sair.Location = New System.Drawing.Point(384, 544)
         Me.cmd_sair.Name = "cmd_sair"
         Me.cmd_sair.RightToLeft = System.Windows.Forms.RightToLeft.No
         Me.cmd_sair.Size = New System.Drawing.Size(121, 33)
@@ -192,7 +192,6 @@
         '
         Me.frm_move.BackColor = System.Drawing.SystemColors.Control
         Me.frm_move.Controls.Add(Me.dgDados)
-        Me.frm_move.Controls.Add(Me.cmd_novo)
         Me.frm_move.Controls.Add(Me.cmd_anterior)
         Me.frm_move.Controls.Add(Me.Label1)
         Me.frm_move.Controls.Add(Me.cmd_proximo)
@@ -200,7 +199,6 @@
         Me.frm_move.Controls.Add(Me.cmd_ultimo)
         Me.frm_move.Controls.Add(Me.cmd_excluir)
         Me.frm_move.Controls.Add(Me.cmd_alterar)
-        Me.frm_move.Controls.Add(Me.cmd_sair)
         Me.frm_move.Cursor = System.Windows.Forms.Cursors.Default
         Me.frm_move.ForeColor = System.Drawing.SystemColors.ControlText
         Me.frm_move.Location = New System.Drawing.Point(8, 160)
@@ -225,7 +223,7 @@
         Me.cmd_novo.BackColor = System.Drawing.SystemColors.Control
         Me.cmd_novo.Cursor = System.Windows.Forms.Cursors.Default
         Me.cmd_novo.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.cmd_novo.Location = New System.Drawing.Point(8, 8)
+        Me.cmd_novo.Location = New System.Drawing.Point(16, 168)
         Me.cmd_novo.Name = "cmd_novo"
         Me.cmd_novo.RightToLeft = System.Windows.Forms.RightToLeft.No
         Me.cmd_novo.Size = New System.Drawing.Size(81, 33)
@@ -300,11 +298,14 @@
         Me.AutoScaleBaseSize = New System.Drawing.Size(5, 13)
         Me.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(250, Byte), Integer), CType(CType(168, Byte), Integer))
         Me.ClientSize = New System.Drawing.Size(472, 583)
+        Me.Controls.Add(Me.cmd_novo)
+        Me.Controls.Add(Me.cmd_sair)
         Me.Controls.Add(Me.frm_move)
         Me.Controls.Add(Me.frm_dados)
         Me.Cursor = System.Windows.Forms.Cursors.Default
         Me.Font = New System.Drawing.Font("Arial", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Location = New System.Drawing.Point(4, 23)
+        Me.KeyPreview = True
         Me.Name = "cadastro_situacao_cheque_devolvido"
         Me.RightToLeft = System.Windows.Forms.RightToLeft.No
         Me.Text = "Cadastro de Situações do Cheque Devolvido"

@@ -29,10 +29,13 @@ Namespace Global.System.Data.OleDb
                     xArquivo = xParte.Substring(xIgual + 1).Trim()
                 End If
             Next
-            If xArquivo Is Nothing Then
-                Throw New ArgumentException("A conexão não informa o arquivo do banco de dados (Data Source).")
+            ' Without a Data Source (another provider's string), Open fails, as it would without
+            ' that provider.
+            If xArquivo IsNot Nothing Then
+                Sqlite = New SqliteConnection("Data Source=" & Stubs.Caminho.Converte(xArquivo) & ";Version=3;FailIfMissing=True")
+            Else
+                Sqlite = New SqliteConnection()
             End If
-            Sqlite = New SqliteConnection("Data Source=" & Stubs.Caminho.Converte(xArquivo) & ";Version=3;FailIfMissing=True")
         End Sub
 
         Public Sub Open()
