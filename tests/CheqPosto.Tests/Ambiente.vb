@@ -1,39 +1,48 @@
 Imports System.IO
 Imports Mono.Data.Sqlite
 
-<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+''' <summary>
+''' Every test class is in this one collection, so that they run one at a time and share the
+''' settings file the program reads as c:\CheqPosto.ini (here /CheqPosto.ini). The file found
+''' before the run is put back after it.
+''' </summary>
+<CollectionDefinition("Programa")>
+Public Class Programa
+    Implements ICollectionFixture(Of Configuracao)
+End Class
+
+Public Class Configuracao
+    Implements IDisposable
+
+    Private ReadOnly mGuardado As String = If(File.Exists(Ambiente.Ini), File.ReadAllText(Ambiente.Ini), Nothing)
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        If mGuardado Is Nothing Then File.Delete(Ambiente.Ini) Else File.WriteAllText(Ambiente.Ini, mGuardado)
+    End Sub
+End Class
 
 ''' <summary>
-''' A settings file read as c:\CheqPosto.ini (here /CheqPosto.ini) that points at a database made
-''' from the schema in a data folder of the tests' own; the settings file found before is put back
-''' at the end of the run.
+''' The settings file names a database of the tests' own, made anew from the schema, in the data
+''' folder of the installation (the program looks for the launching system's request file beside
+''' that folder).
 ''' </summary>
 Public Module Ambiente
 
     Public ReadOnly Raiz As String = Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "../../../../.."))
-    Public ReadOnly Pasta As String = Path.Combine(Path.GetTempPath(), "CheqPostoTestes/")
     Public Const Ini As String = "/CheqPosto.ini"
-    Public ReadOnly Banco As String = Pasta & "CheqPosto.db"
-
-    Private mGuardado As String
+    Public Const Pasta As String = "/Bradeza.Net/CheqPosto/Data/"
+    Public Const Banco As String = Pasta & "CheqPostoTestes.db"
+    Public Const Pedido As String = "/Bradeza.Net/CheqPosto/CheqPosto_cadastro.ini"
 
     ''' <summary>
     ''' A new database from the schema and the settings file that names it.
     ''' </summary>
     Public Sub Prepara()
         Directory.CreateDirectory(Pasta)
-        If mGuardado Is Nothing Then
-            mGuardado = If(File.Exists(Ini), File.ReadAllText(Ini), "")
-            AddHandler AppDomain.CurrentDomain.ProcessExit, AddressOf Restaura
-        End If
         File.WriteAllText(Ini, File.ReadAllText(Path.Combine(Raiz, "001_CheqPosto/dados/CheqPosto.ini")) _
-                          .Replace("Diretorio BD=/Bradeza.Net/CheqPosto/Data/", "Diretorio BD=" & Pasta))
+                          .Replace("Nome do Banco de Dados=CheqPosto.db", "Nome do Banco de Dados=" & Path.GetFileName(Banco)))
         If File.Exists(Banco) Then File.Delete(Banco)
         Executa(File.ReadAllText(Path.Combine(Raiz, "001_CheqPosto/dados/CheqPosto.sql")))
-    End Sub
-
-    Private Sub Restaura(ByVal sender As Object, ByVal e As EventArgs)
-        If mGuardado = "" Then File.Delete(Ini) Else File.WriteAllText(Ini, mGuardado)
     End Sub
 
     ''' <summary>

@@ -4,6 +4,7 @@ Imports CadastroDLL
 ''' <summary>
 ''' The library's classes on a database made from the schema, as their callers use them.
 ''' </summary>
+<Collection("Programa")>
 Public Class ClassesTest
 
     Public Sub New()

@@ -4,6 +4,7 @@ Imports CheqPostoRN
 ''' The rules the library's SQL rests on: the sql* helpers and preparaData/preparaTexto as the
 ''' Access branch writes them, and ReadINI.
 ''' </summary>
+<Collection("Programa")>
 Public Class FuncoesDiversasTest
 
     Private Function Monta(ByVal pMonta As Action) As String
@@ -42,7 +43,7 @@ Public Class FuncoesDiversasTest
     <Fact>
     Public Sub ReadINILeAChaveDaSecaoEVazioQuandoFalta()
         Ambiente.Prepara()
-        Assert.Equal("CheqPosto.db", FuncoesDiversas.ReadINI("LOCAL", "Nome do Banco de Dados", "c:\CheqPosto.ini"))
+        Assert.Equal("CheqPostoTestes.db", FuncoesDiversas.ReadINI("LOCAL", "Nome do Banco de Dados", "c:\CheqPosto.ini"))
         Assert.Equal("ACCESS", FuncoesDiversas.ReadINI("SGBD", "Gerenciador de Banco de Dados", "c:\CheqPosto.ini"))
         Assert.Equal("", FuncoesDiversas.ReadINI("LOCAL", "Inexistente", "c:\CheqPosto.ini"))
         Assert.Equal("", FuncoesDiversas.ReadINI("LOCAL", "Drive", "c:\Inexistente.ini"))

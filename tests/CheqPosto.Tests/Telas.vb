@@ -1,0 +1,92 @@
+Imports System.Threading
+
+''' <summary>
+''' The program started as it starts itself (frm_cadastro and its Load) on a UI thread of its own,
+''' and the screens driven there. The message boxes that a screen shows are answered from
+''' Respostas (Cancel when it is empty) and their captions kept in Caixas.
+''' </summary>
+Public Module Telas
+
+    Public ReadOnly Caixas As New List(Of String)
+    Public ReadOnly Respostas As New Queue(Of DialogResult)
+    Public ReadOnly Falhas As New List(Of Exception)
+
+    ' The main window is never closed: closing it ends the program, and the test run with it.
+    Friend Principal As frm_cadastro
+    Private ReadOnly mPronto As New ManualResetEvent(False)
+
+    ''' <summary>
+    ''' The program on a new database: started the first time, connected anew after that.
+    ''' </summary>
+    Public Sub Inicia()
+        If Principal Is Nothing Then
+            Ambiente.Prepara()
+            If IO.File.Exists(Ambiente.Pedido) Then IO.File.Delete(Ambiente.Pedido)
+            Dim xTela As New Thread(AddressOf Executa) With {.IsBackground = True}
+            xTela.SetApartmentState(ApartmentState.STA)
+            xTela.Start()
+            mPronto.WaitOne()
+        Else
+            NaTela(Sub() Conectar.FechaConexao())
+            Ambiente.Prepara()
+            NaTela(Sub() Conectar.AbreConexao())
+        End If
+        Caixas.Clear()
+        Respostas.Clear()
+        Falhas.Clear()
+    End Sub
+
+    Private Sub Executa()
+        AddHandler Application.ThreadException, Sub(s, e) Falhas.Add(e.Exception)
+        Principal = New frm_cadastro
+        AddHandler Principal.Shown, Sub() mPronto.Set()
+        Dim xRelogio As New System.Windows.Forms.Timer With {.Interval = 50}
+        AddHandler xRelogio.Tick, AddressOf Responde
+        xRelogio.Start()
+        Application.Run(Principal)
+    End Sub
+
+    ''' <summary>
+    ''' Runs pAcao on the program's UI thread; a failure in it, or in a window it opened, fails here.
+    ''' </summary>
+    Public Sub NaTela(ByVal pAcao As Action)
+        Principal.Invoke(pAcao)
+        If Falhas.Count > 0 Then Throw New Exception("Falha na tela", Falhas(0))
+    End Sub
+
+    ''' <summary>
+    ''' When a window of type pTipo opens (call it on the UI thread, before what opens it), pAcao
+    ''' runs on it once. Each call has a timer of its own, so a dialog opened inside another one's
+    ''' action is reached too. A failure in pAcao closes the window and fails NaTela.
+    ''' </summary>
+    Public Sub AoAbrir(ByVal pTipo As String, ByVal pAcao As Action(Of Form))
+        Dim xRelogio As New System.Windows.Forms.Timer With {.Interval = 50}
+        AddHandler xRelogio.Tick,
+            Sub()
+                For Each xForm As Form In Application.OpenForms
+                    If xForm.Visible AndAlso xForm.GetType().Name = pTipo Then
+                        xRelogio.Dispose()
+                        Try
+                            pAcao(xForm)
+                        Catch xErro As Exception
+                            Falhas.Add(xErro)
+                            xForm.Close()
+                        End Try
+                        Exit For
+                    End If
+                Next
+            End Sub
+        xRelogio.Start()
+    End Sub
+
+    Private Sub Responde(ByVal sender As Object, ByVal e As EventArgs)
+        For Each xForm As Form In Application.OpenForms
+            If xForm.Visible AndAlso xForm.GetType().Name = "MessageBoxForm" Then
+                Caixas.Add(xForm.Text)
+                xForm.DialogResult = If(Respostas.Count > 0, Respostas.Dequeue(), DialogResult.Cancel)
+                Exit For
+            End If
+        Next
+    End Sub
+
+End Module
