@@ -51,7 +51,11 @@ Public Module Telas
     ''' </summary>
     Public Sub NaTela(ByVal pAcao As Action)
         Principal.Invoke(pAcao)
-        If Falhas.Count > 0 Then Throw New Exception("Falha na tela", Falhas(0))
+        If Falhas.Count > 0 Then
+            Dim xFalha As Exception = Falhas(0)
+            Falhas.Clear()
+            Throw New Exception("Falha na tela", xFalha)
+        End If
     End Sub
 
     ''' <summary>
@@ -77,6 +81,25 @@ Public Module Telas
                 Next
             End Sub
         xRelogio.Start()
+    End Sub
+
+    ''' <summary>
+    ''' A key typed on pControle, as the control hands it to its KeyPress handlers.
+    ''' </summary>
+    Public Sub Tecla(ByVal pControle As Control, ByVal pTecla As Char)
+        Evento(pControle, "OnKeyPress", New KeyPressEventArgs(pTecla))
+    End Sub
+
+    ''' <summary>
+    ''' The window activated, as a window manager does when it gets the focus (Xvfb has none).
+    ''' </summary>
+    Public Sub Ativa(ByVal pForm As Form)
+        Evento(pForm, "OnActivated", EventArgs.Empty)
+    End Sub
+
+    Private Sub Evento(ByVal pControle As Control, ByVal pMetodo As String, ByVal pArgumentos As EventArgs)
+        pControle.GetType().GetMethod(pMetodo, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance) _
+            .Invoke(pControle, {pArgumentos})
     End Sub
 
     Private Sub Responde(ByVal sender As Object, ByVal e As EventArgs)

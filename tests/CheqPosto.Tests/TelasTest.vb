@@ -1,4 +1,5 @@
 Imports CheqPostoRN
+Imports System.Linq
 
 ''' <summary>
 ''' The screens, opened as the program opens them, doing their jobs on the database.
@@ -38,6 +39,66 @@ Public Class TelasTest
                      End Sub)
         Assert.Equal({"Exclusão de Registro!"}, Telas.Caixas)
         Assert.Equal(1L, Ambiente.Executa("SELECT COUNT(1) FROM TipoTelefone"))
+    End Sub
+
+    <Fact>
+    Public Sub ConsultaDeChequesAchaOClientePeloNomeESomaSeusCheques()
+        Dim xHoje As String = Today.ToString("yyyy-MM-dd")
+        Ambiente.Executa("INSERT INTO Pessoa VALUES (100001, 'MARIA SOUZA', '', 0, 1, 1, '2026-01-05 00:00:00', NULL, '', 'B', 'S', 30, 1000);" &
+                         "INSERT INTO Pessoa VALUES (100002, 'JOSE LIMA', '', 0, 1, 1, '2026-01-05 00:00:00', NULL, '', 'B', 'S', 30, 1000);" &
+                         "INSERT INTO PessoaFisica VALUES (100001, NULL, 3, '11144477735', '', '', 0, 6, '', '', '');" &
+                         "INSERT INTO Movimento_Cheque VALUES (1, '11144477735', 'MARIA', 300, '2026-01-01', '" & xHoje & " 00:00:00');" &
+                         "INSERT INTO Movimento_Cheque VALUES (1, '11144477735', 'MARIA', 200, '2026-01-01', '" & Today.AddDays(10).ToString("yyyy-MM-dd") & " 00:00:00');" &
+                         "INSERT INTO Movimento_Cheque VALUES (1, '11144477735', 'MARIA', 500, '2026-01-01', '" & Today.AddDays(-10).ToString("yyyy-MM-dd") & " 00:00:00');")
+        Telas.NaTela(Sub()
+                         Telas.AoAbrir("consultaCheq",
+                             Sub(f)
+                                 Dim xTela As consultaCheq = f
+                                 Telas.AoAbrir("consulta_pessoa",
+                                     Sub(p)
+                                         Dim xPesquisa As consulta_pessoa = p
+                                         xPesquisa.txt_nome.Text = "MARIA"
+                                         xPesquisa.cmd_ok.PerformClick()
+                                         Telas.Tecla(xPesquisa.dgDados, ChrW(13))
+                                     End Sub)
+                                 xTela.btnPesquisaNome.PerformClick()
+                                 Assert.Equal("111.444.777-35", xTela.txtCpfCnpj.Text)
+                                 Assert.Equal("MARIA SOUZA", xTela.lblNome.Text)
+                                 Assert.Equal("1.000,00", xTela.lblLimiteCredito.Text)
+                                 Assert.Equal("500,00", xTela.lblChequeVencer.Text)
+                                 Assert.Equal("500,00", xTela.lblCreditoRestante.Text)
+
+                                 ' A returned cheque blocks the credit left.
+                                 Ambiente.Executa("INSERT INTO Movimento_Cheque_Devolvido VALUES ('11144477735', 'MARIA', 80)")
+                                 xTela.btnConsultaCpfCnpj.PerformClick()
+                                 Assert.Equal("0,00", xTela.lblCreditoRestante.Text)
+                                 Assert.StartsWith("Este cliente tem 1 cheque(s) devolvido(s)", xTela.lblMensagem.Text)
+                                 xTela.Close()
+                             End Sub)
+                         Telas.Principal.Button4.PerformClick()
+                     End Sub)
+        Assert.Equal({"Atenção!"}, Telas.Caixas)
+    End Sub
+
+    <Fact>
+    Public Sub CalendarioPassaOPeriodoMarcadoComDoisDias()
+        Telas.NaTela(Sub()
+                         Telas.AoAbrir("bradeza_calendario",
+                             Sub(f)
+                                 Dim xTela As bradeza_calendario = f
+                                 Telas.Ativa(xTela)
+                                 Dim xDia = Function(pDia As String) xTela.Panel1.Controls.OfType(Of Button)().First(Function(b) b.Text = pDia)
+                                 xDia("10").PerformClick()
+                                 xDia("20").PerformClick()
+                                 Assert.Equal("10", xTela.txt_diferenca.Text)
+                                 xTela.Close()
+                             End Sub)
+                         sgp_variaveis_globais.g_string = ""
+                         Dim xCalendario As New bradeza_calendario
+                         xCalendario.ShowDialog()
+                     End Sub)
+        Dim xInicio As New Date(Today.Year, Today.Month, 10)
+        Assert.Equal(xInicio & "|@|" & xInicio.AddDays(10) & "|@|", sgp_variaveis_globais.g_string)
     End Sub
 
 End Class
