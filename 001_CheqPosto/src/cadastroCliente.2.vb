@@ -95,8 +95,9 @@ Partial Friend Class cadastroCliente
     Private Sub AtualizaDataGridReferencia(ByVal pCodigo As Integer)
 
         'Cria dataGridReferencia
-        dtgReferencia.DataSource = Referencia.MontaDS("SELECT Nome, Telefone, [Grau de Relacionamento] FROM Referencia WHERE Codigo = " & CStr(pCodigo) & " ORDER BY Ordem")
-        dtgReferencia.DataMember = "Referencia"
+        ' Source and member are set in one call: set one after the other, Mono's DataGrid drops the
+        ' columns of the designer's table style when the grid is bound a second time.
+        dtgReferencia.SetDataBinding(Referencia.MontaDS("SELECT Nome, Telefone, [Grau de Relacionamento] FROM Referencia WHERE Codigo = " & CStr(pCodigo) & " ORDER BY Ordem"), "Referencia")
 
         'Monta Máscara Telefone
         Dim lLinha As Short

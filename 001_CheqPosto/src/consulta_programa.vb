@@ -272,7 +272,7 @@ Trata_Erro:
 		Dim lCampoDefault As String
 		Dim lOperadorDefault As String
 		
-        lCampoDefault = "Nome para Menu"
+        lCampoDefault = "[Nome para Menu]"
 		lOperadorDefault = "Semelhante"
 		txt_condicao.Text = "A"
 		

@@ -101,4 +101,54 @@ Public Class TelasTest
         Assert.Equal(xInicio & "|@|" & xInicio.AddDays(10) & "|@|", sgp_variaveis_globais.g_string)
     End Sub
 
+    <Fact>
+    Public Sub ClienteIncluiPessoaFisicaComEnderecoTelefoneEReferencia()
+        Ambiente.Executa("INSERT INTO TipoTelefone VALUES (1, 'Residencial')")
+        Telas.NaTela(Sub()
+                         Telas.AoAbrir("cadastroCliente",
+                             Sub(f)
+                                 Dim xTela As cadastroCliente = f
+                                 xTela.BtnNovo.PerformClick()
+                                 Assert.Equal("100001", xTela.txtCodigo.Text)
+                                 xTela.txtNome.Text = "MARIA SOUZA"
+                                 xTela.txtLogradouro.Text = "RUA 1"
+                                 xTela.txtBairro.Text = "CENTRO"
+                                 xTela.txtCidade.Text = "TRINDADE"
+                                 xTela.txtUF.Text = "GO"
+                                 xTela.txtCEP.Text = "75.380-000"
+                                 xTela.cboTipoCliente.SelectedIndex = 0
+                                 xTela.txtCondicao.Text = "B"
+                                 xTela.cboAprovado.SelectedIndex = 0
+                                 xTela.txtPrazo.Text = "30"
+                                 xTela.txtLimiteCredito.Text = "1.500,00"
+                                 xTela.txtCPF.Text = "111.444.777-35"
+                                 xTela.cboSexo.SelectedIndex = 0
+                                 xTela.txtRG.Text = "1234567"
+                                 xTela.txtOrgaoEmissor.Text = "SSP"
+                                 xTela.txtRendaMensal.Text = "2.000,00"
+                                 xTela.cboEstadoCivil.SelectedIndex = 0
+
+                                 ' The phone's type is kept as its code and read through the grid as its name.
+                                 Dim xTelefone As DataRowView = CType(xTela.dtgTelefone.DataSource, DataView).AddNew()
+                                 xTelefone("Telefone") = "6233334444"
+                                 xTelefone("TipoFone") = 1
+                                 xTelefone.EndEdit()
+                                 Assert.Equal("Residencial", xTela.dtgTelefone.Item(0, 1))
+                                 CType(xTela.dtgReferencia.DataSource, DataSet).Tables("Referencia").Rows.Add("JOSE SOUZA", "6299990000", "IRMÃO")
+
+                                 xTela.btnOk.PerformClick()
+                                 Assert.Equal("100001", xTela.txtCodigo.Text)
+                                 Assert.Equal("111.444.777-35", xTela.txtCPF.Text)
+                                 Assert.Equal("1.500,00", xTela.txtLimiteCredito.Text)
+                                 xTela.Close()
+                             End Sub)
+                         Telas.Principal.Button2.PerformClick()
+                     End Sub)
+        Assert.Empty(Telas.Caixas)
+        Assert.Equal("11144477735", Ambiente.Executa("SELECT CPF FROM PessoaFisica WHERE Codigo = 100001"))
+        Assert.Equal("75380000", Ambiente.Executa("SELECT CEP FROM Endereco WHERE Codigo = 100001 AND Ordem = 1"))
+        Assert.Equal(1L, Ambiente.Executa("SELECT Tipo FROM Telefone WHERE Codigo = 100001 AND Telefone = '6233334444'"))
+        Assert.Equal("JOSE SOUZA", Ambiente.Executa("SELECT Nome FROM Referencia WHERE Codigo = 100001"))
+    End Sub
+
 End Class
