@@ -314,7 +314,9 @@ Partial Friend Class cadastroCliente
                 Else
                     txtDataNascimento.Text = ""
                 End If
-                cboSexo.SelectedValue = PessoaFisica.Sexo
+                ' Mono's combo matches SelectedValue without converting it, so the code goes in as the
+                ' Short that the Sexo table holds.
+                cboSexo.SelectedValue = CShort(PessoaFisica.Sexo)
                 txtRG.Text = PessoaFisica.RG
                 txtOrgaoEmissor.Text = PessoaFisica.OrgaoEmissor
                 txtRendaMensal.Text = Format(PessoaFisica.RendaMensal, "###,###,##0.00")

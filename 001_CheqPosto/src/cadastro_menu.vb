@@ -254,7 +254,9 @@ Friend Class cadastro_menu
 
         If Usuario.LocalizarCodigo(lUsuario) Then
 
-            cboUsuario.SelectedValue = CStr(lUsuario)
+            ' Mono's combo matches SelectedValue without converting it, so the code goes in as the
+            ' Short that the Usuario table holds.
+            cboUsuario.SelectedValue = lUsuario
 
         Else
 
@@ -305,7 +307,7 @@ Friend Class cadastro_menu
 
                 Else
 
-                    cboUsuario.SelectedValue = CStr(Usuario.Codigo)
+                    cboUsuario.SelectedValue = Usuario.Codigo
                     lUsuario = Usuario.Codigo
                     ' Calling the Leave handler directly syncs the text box and lUsuario and
                     ' reloads the menu tree. Exit Sub skips the clearing below.

@@ -120,12 +120,15 @@ Public Class CadastrosTest
     <Fact>
     Public Sub MenuIncluiEExcluiUmProgramaDoUsuario()
         Ambiente.Executa("INSERT INTO Usuario VALUES (1, 'OPERADOR', '1899-12-30 08:00:00', '1899-12-30 18:00:00', 'A', '', 1);" &
+                         "INSERT INTO Usuario VALUES (2, 'ANA', '1899-12-30 08:00:00', '1899-12-30 18:00:00', 'A', '', 1);" &
                          "INSERT INTO Programa VALUES ('CA', 'Cadastro de Bancos', 'Bancos', 'cadastro_banco', 'S', '', 1)")
         sgp_variaveis_globais.g_usuario = 1
         Telas.Respostas.Enqueue(DialogResult.Yes)
         Telas.Respostas.Enqueue(DialogResult.Yes)
         Abre(Function() New cadastro_menu,
              Sub(xTela)
+                 ' The menu shown is the user's of the request, not the first in the list.
+                 Assert.Equal("OPERADOR", xTela.cboUsuario.Text)
                  xTela.TreeViewPrograma.SelectedNode = xTela.TreeViewPrograma.Nodes(0).Nodes(0)
                  Telas.Tecla(xTela.TreeViewPrograma, ChrW(13))
                  Assert.Equal("Bancos", xTela.TreeViewMenu.Nodes(0).Nodes(0).Text)

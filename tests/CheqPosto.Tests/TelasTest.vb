@@ -140,6 +140,7 @@ Public Class TelasTest
                                  Assert.Equal("100001", xTela.txtCodigo.Text)
                                  Assert.Equal("111.444.777-35", xTela.txtCPF.Text)
                                  Assert.Equal("1.500,00", xTela.txtLimiteCredito.Text)
+                                 Assert.Equal("Dados não informados", xTela.cboSexo.Text)
                                  xTela.Close()
                              End Sub)
                          Telas.Principal.Button2.PerformClick()
