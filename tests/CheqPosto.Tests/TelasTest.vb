@@ -128,11 +128,16 @@ Public Class TelasTest
                                  xTela.txtRendaMensal.Text = "2.000,00"
                                  xTela.cboEstadoCivil.SelectedIndex = 0
 
-                                 ' The phone's type is kept as its code and read through the grid as its name.
+                                 ' The phone's type is chosen in its cell's combo, kept as its code and read
+                                 ' through the grid as its name.
                                  Dim xTelefone As DataRowView = CType(xTela.dtgTelefone.DataSource, DataView).AddNew()
                                  xTelefone("Telefone") = "6233334444"
-                                 xTelefone("TipoFone") = 1
                                  xTelefone.EndEdit()
+                                 xTela.tabDados.SelectedIndex = 2
+                                 xTela.dtgTelefone.CurrentCell = New DataGridCell(0, 1)
+                                 Dim xTipo As DataGridCombobox.DataGridComboBoxColumn = xTela.dtgTelefone.TableStyles(0).GridColumnStyles(1)
+                                 xTipo.ColumnComboBox.SelectedIndex = xTipo.ColumnComboBox.FindStringExact("Residencial")
+                                 xTela.dtgTelefone.CurrentCell = New DataGridCell(0, 0)
                                  Assert.Equal("Residencial", xTela.dtgTelefone.Item(0, 1))
                                  CType(xTela.dtgReferencia.DataSource, DataSet).Tables("Referencia").Rows.Add("JOSE SOUZA", "6299990000", "IRMÃO")
 

@@ -13,6 +13,9 @@ Public Class DataGridComboBoxColumn
     Public ColumnComboBox As New NoKeyUpCombo
 
     Public Sub New()
+        ' A context of its own, so that the list given to DataSource fills the combo before it is
+        ' placed on the grid.
+        ColumnComboBox.BindingContext = New BindingContext()
         ColumnComboBox.DropDownStyle = ComboBoxStyle.DropDownList
         ColumnComboBox.Visible = False
     End Sub
