@@ -139,7 +139,7 @@ Public Class BaseCadastro
         btnOk.Visible = True
         btnCancelar.Visible = True
         txtCodigo.Text = 0
-        ' This moves EstadoCivil to the last record, but lCodigo is left untouched so Cancel can
+        ' This moves TabelaCadastro to the last record, but lCodigo is left untouched so Cancel can
         ' return to the record shown before.
         If TabelaCadastro.LocalizarUltimo() Then
             txtCodigo.Text = TabelaCadastro.Codigo
