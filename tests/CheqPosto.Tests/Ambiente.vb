@@ -35,10 +35,15 @@ Public Module Ambiente
     Public Const Pedido As String = "/Bradeza.Net/CheqPosto/CheqPosto_cadastro.ini"
 
     ''' <summary>
-    ''' A new database from the schema and the settings file that names it.
+    ''' A new database from the schema and the settings file that names it, and, as the start
+    ''' command makes them, the blank day images that the calendar opens as \vb5\sgp\icons\*.bmp
+    ''' (on Linux a file name of the data folder, the program's current folder).
     ''' </summary>
     Public Sub Prepara()
         Directory.CreateDirectory(Pasta)
+        For Each xIcone As String In {"dia_vermelho", "dia_azul", "dia_inicial", "dia_final"}
+            File.Copy(Path.Combine(Raiz, "001_CheqPosto/dados/icones/dia.bmp"), Pasta & "\vb5\sgp\icons\" & xIcone & ".bmp", True)
+        Next
         File.WriteAllText(Ini, File.ReadAllText(Path.Combine(Raiz, "001_CheqPosto/dados/CheqPosto.ini")) _
                           .Replace("Nome do Banco de Dados=CheqPosto.db", "Nome do Banco de Dados=" & Path.GetFileName(Banco)))
         If File.Exists(Banco) Then File.Delete(Banco)
