@@ -3,8 +3,10 @@
 ' System.Data's own classes; it hands on to SQLite through Mono.Data.Sqlite. The Data Source of
 ' the connection string is the database file (Windows path rule of Caminho), which must exist, as
 ' with Jet. The Access SQL the program writes is translated: "SELECT TOP n ..." becomes
-' "... LIMIT n" and #mm/dd/yyyy# and #hh:mm:ss# literals become ISO text. ? parameters bind by
-' position.
+' "... LIMIT n" and #mm/dd/yyyy# and #hh:mm:ss# literals become ISO text. Jet's rules are kept
+' where SQLite's differ: / divides without truncating, and a quoted day/month/year date compared
+' with a date column is compared as a date. (Text compares without regard to case through the
+' schema's COLLATE NOCASE.) ? parameters bind by position.
 Option Strict On
 Option Explicit On
 
@@ -20,6 +22,8 @@ Namespace Global.System.Data.OleDb
         Implements IDisposable
 
         Friend ReadOnly Sqlite As SqliteConnection
+        ' The DATETIME columns of the database's tables, read when it opens.
+        Friend ReadOnly Datas As New HashSet(Of String)(StringComparer.OrdinalIgnoreCase)
 
         Public Sub New(ByVal connectionString As String)
             Dim xArquivo As String = Nothing
@@ -40,6 +44,13 @@ Namespace Global.System.Data.OleDb
 
         Public Sub Open()
             Sqlite.Open()
+            Using xComando As New SqliteCommand("SELECT c.name FROM sqlite_master t, pragma_table_info(t.name) c WHERE t.type = 'table' AND c.type = 'DATETIME'", Sqlite)
+                Using xLeitor As SqliteDataReader = xComando.ExecuteReader()
+                    Do While xLeitor.Read()
+                        Datas.Add(xLeitor.GetString(0))
+                    Loop
+                End Using
+            End Using
         End Sub
 
         Public Sub Close()
@@ -66,7 +77,7 @@ Namespace Global.System.Data.OleDb
         Public ReadOnly Parameters As New OleDbParameterCollection
 
         Public Sub New(ByVal cmdText As String, ByVal connection As OleDbConnection)
-            mComando = New SqliteCommand(SqlAccess.Traduz(cmdText))
+            mComando = New SqliteCommand(SqlAccess.Traduz(cmdText, If(connection Is Nothing, Nothing, connection.Datas)))
             If connection IsNot Nothing Then mComando.Connection = connection.Sqlite
         End Sub
 
@@ -127,7 +138,7 @@ Namespace Global.System.Data.OleDb
         End Sub
 
         Public Function Fill(ByVal dataSet As DataSet, ByVal srcTable As String) As Integer
-            Using xAdaptador As New SqliteDataAdapter(New SqliteCommand(SqlAccess.Traduz(mSql), mConexao.Sqlite))
+            Using xAdaptador As New SqliteDataAdapter(New SqliteCommand(SqlAccess.Traduz(mSql, mConexao.Datas), mConexao.Sqlite))
                 Return xAdaptador.Fill(dataSet, srcTable)
             End Using
         End Function
@@ -141,8 +152,12 @@ Namespace Global.System.Data.OleDb
         Private ReadOnly mTop As New Regex("^\s*SELECT\s+TOP\s+(\d+)\s+", RegexOptions.IgnoreCase)
         Private ReadOnly mData As New Regex("^(\d{1,2})/(\d{1,2})/(\d{4})$")
         Private ReadOnly mHora As New Regex("^(\d{1,2}):(\d{2})(?::(\d{2}))?$")
+        Private ReadOnly mComparacao As New Regex("(?:\[([^\]]+)\]|(\w+))\s*(?:=|<>|<=|>=|<|>)\s*$")
 
-        Public Function Traduz(ByVal pSql As String) As String
+        ''' <summary>
+        ''' pDatas: the database's DATETIME columns (none when Nothing).
+        ''' </summary>
+        Public Function Traduz(ByVal pSql As String, ByVal pDatas As HashSet(Of String)) As String
             Dim xSaida As New StringBuilder()
             Dim i As Integer = 0
             Do While i < pSql.Length
@@ -154,6 +169,19 @@ Namespace Global.System.Data.OleDb
                     Do While xFim < pSql.Length - 1 AndAlso (pSql.Chars(xFim) <> "'"c OrElse pSql.Chars(xFim + 1) = "'"c)
                         xFim += If(pSql.Chars(xFim) = "'"c, 2, 1)
                     Loop
+                    ' 'dd/mm/yyyy' compared with a date column, read as Jet reads it: a date.
+                    Dim xData As Match = mData.Match(pSql.Substring(i + 1, Math.Max(xFim - i - 1, 0)))
+                    Dim xColuna As Match = If(xData.Success AndAlso pDatas IsNot Nothing, mComparacao.Match(xSaida.ToString()), Match.Empty)
+                    If xColuna.Success AndAlso pDatas.Contains(xColuna.Groups(1).Value & xColuna.Groups(2).Value) Then
+                        xSaida.Append(Texto(New Date(CInt(xData.Groups(3).Value), CInt(xData.Groups(2).Value), CInt(xData.Groups(1).Value))))
+                        i = xFim + 1
+                        Continue Do
+                    End If
+                ElseIf c = "/"c Then
+                    ' Jet's / always gives the fraction; SQLite's truncates between integers.
+                    xSaida.Append(" * 1.0 /")
+                    i += 1
+                    Continue Do
                 ElseIf c = "["c Then
                     xFim = pSql.IndexOf("]"c, i)
                 ElseIf c = "#"c Then
@@ -185,16 +213,18 @@ Namespace Global.System.Data.OleDb
         Private Function Literal(ByVal pTexto As String) As String
             Dim xData As Match = mData.Match(pTexto.Trim())
             If xData.Success Then
-                Dim xValor As New Date(CInt(xData.Groups(3).Value), CInt(xData.Groups(1).Value), CInt(xData.Groups(2).Value))
-                Return "'" & xValor.ToString("yyyy-MM-dd HH:mm:ss", CultureInfo.InvariantCulture) & "'"
+                Return Texto(New Date(CInt(xData.Groups(3).Value), CInt(xData.Groups(1).Value), CInt(xData.Groups(2).Value)))
             End If
             Dim xHora As Match = mHora.Match(pTexto.Trim())
             If xHora.Success Then
                 Dim xSegundos As Integer = If(xHora.Groups(3).Success, CInt(xHora.Groups(3).Value), 0)
-                Dim xValor As New Date(1899, 12, 30, CInt(xHora.Groups(1).Value), CInt(xHora.Groups(2).Value), xSegundos)
-                Return "'" & xValor.ToString("yyyy-MM-dd HH:mm:ss", CultureInfo.InvariantCulture) & "'"
+                Return Texto(New Date(1899, 12, 30, CInt(xHora.Groups(1).Value), CInt(xHora.Groups(2).Value), xSegundos))
             End If
             Return Nothing
+        End Function
+
+        Private Function Texto(ByVal pValor As Date) As String
+            Return "'" & pValor.ToString("yyyy-MM-dd HH:mm:ss", CultureInfo.InvariantCulture) & "'"
         End Function
 
     End Module

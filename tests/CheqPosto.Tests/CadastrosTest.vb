@@ -118,6 +118,17 @@ Public Class CadastrosTest
     End Sub
 
     <Fact>
+    Public Sub ProgramaAbreNoUltimoPeloNomeNoDisco()
+        Ambiente.Executa("INSERT INTO Programa VALUES ('CA', 'Cadastro de Bancos', 'Bancos', 'cadastro_banco', 'S', '', 1);" &
+                         "INSERT INTO Programa VALUES ('CO', 'Consulta de Cheques', 'Cheques', 'consultaCheq', 'N', '', 2)")
+        Abre(Function() New cadastro_programa,
+             Sub(xTela)
+                 Assert.Equal("consultaCheq", xTela.txt_disco.Text)
+                 Assert.True(xTela.cmd_pesquisa.Enabled)
+             End Sub)
+    End Sub
+
+    <Fact>
     Public Sub MenuIncluiEExcluiUmProgramaDoUsuario()
         Ambiente.Executa("INSERT INTO Usuario VALUES (1, 'OPERADOR', '1899-12-30 08:00:00', '1899-12-30 18:00:00', 'A', '', 1);" &
                          "INSERT INTO Usuario VALUES (2, 'ANA', '1899-12-30 08:00:00', '1899-12-30 18:00:00', 'A', '', 1);" &
@@ -144,9 +155,10 @@ Public Class CadastrosTest
 
     <Fact>
     Public Sub ConversaoCriaClientesDosChequesBaixadosENegativaOsDevolvidos()
-        Ambiente.Executa("INSERT INTO Baixa_Cheque VALUES ('11144477735', 'ANA', '6233331111', 120, '2025-05-01 00:00:00');" &
-                         "INSERT INTO Baixa_Cheque VALUES ('11144477735', 'ANA SILVA', '6299998888', 480, '2025-09-01 00:00:00');" &
+        Ambiente.Executa("INSERT INTO Baixa_Cheque VALUES ('11144477735', 'ANA', '6233331111', 200, '2025-05-01 00:00:00');" &
+                         "INSERT INTO Baixa_Cheque VALUES ('11144477735', 'ANA SILVA', '6299998888', 410, '2025-09-01 00:00:00');" &
                          "INSERT INTO Baixa_Cheque VALUES ('52998224725', 'RUI', '6230001000', 50, '2025-09-01 00:00:00');" &
+                         "INSERT INTO Baixa_Cheque VALUES ('52998224725', 'RUI', '6230001000', 90, '2004-12-01 00:00:00');" &
                          "INSERT INTO Movimento_Cheque_Devolvido VALUES ('11144477735', 'ANA SILVA', 80);" &
                          "INSERT INTO Movimento_Cheque_Devolvido VALUES ('11222333000181', 'AUTO POSTO', 300)")
         Abre(Function() New converteChequeBaixado,
@@ -154,8 +166,9 @@ Public Class CadastrosTest
                  xTela.txtQtd.Text = "2"
                  xTela.btnConverte.PerformClick()
                  ' An issuer with two cleared cheques becomes an approved customer with a limit of
-                 ' a sixth of their sum; one with a single cheque is left out.
-                 Assert.Equal("B|S|100", Ambiente.Executa("SELECT Condicao || '|' || Aprovado || '|' || [Limite de Credito] FROM Pessoa WHERE Nome = 'ANA SILVA'"))
+                 ' a sixth of their sum, in centavos; one with a single cheque issued from 01/07/2005
+                 ' on is left out.
+                 Assert.Equal("B|S|101.6667", Ambiente.Executa("SELECT Condicao || '|' || Aprovado || '|' || [Limite de Credito] FROM Pessoa WHERE Nome = 'ANA SILVA'"))
                  Assert.Equal("6299998888", Ambiente.Executa("SELECT Telefone FROM Telefone"))
                  Assert.Equal(1L, Ambiente.Executa("SELECT COUNT(1) FROM Pessoa"))
 
