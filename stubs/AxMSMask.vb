@@ -1,6 +1,7 @@
 ' Stand-in for AxMSMask.AxMaskEdBox, the ActiveX masked edit box (MSMASK32.OCX) that Windows gave
 ' the program: a WinForms masked text box with the members the program calls. CtlText and
-' defaultText are the text shown, prompt characters and literals included ("__:__" when empty);
+' defaultText are the text shown, prompt characters and literals included ("__:__" when empty),
+' read from the mask itself (Mono's Mask resets TextMaskFormat);
 ' KeyPressEvent hands the key as keyAscii, and a keyAscii set to 0 drops the key.
 Option Strict On
 Option Explicit On
@@ -31,7 +32,7 @@ Namespace Global.AxMSMask
 
         Public Property CtlText() As String
             Get
-                Return Text
+                Return MaskedTextProvider.ToString(True, True)
             End Get
             Set(ByVal Value As String)
                 Text = Value
@@ -40,7 +41,7 @@ Namespace Global.AxMSMask
 
         Public Property defaultText() As String
             Get
-                Return Text
+                Return MaskedTextProvider.ToString(True, True)
             End Get
             Set(ByVal Value As String)
                 Text = Value

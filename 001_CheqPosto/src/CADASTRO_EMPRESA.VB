@@ -45,7 +45,7 @@ Friend Class cadastro_empresa
 		ElseIf txt_estado.Text = "" Then 
 			MsgBox("Informe o estado.", MsgBoxStyle.Information + MsgBoxStyle.OKOnly, "Atenção!")
 			txt_estado.Focus()
-		ElseIf Val(txtCEP.Text) < 10000000 Then 
+		ElseIf Val(fDesmascaraCEP(txtCEP.Text)) < 10000000 Then 
 			MsgBox("Informe o cep.", MsgBoxStyle.Information + MsgBoxStyle.OKOnly, "Atenção!")
 			txtCEP.Focus()
 		ElseIf txtCNPJ.Text = "" Then 
@@ -107,7 +107,7 @@ Friend Class cadastro_empresa
 		txt_cidade.Text = Empresa.Cidade
 		txt_estado.Text = Empresa.Estado
 		txtCEP.Text = Empresa.CEP
-		txtCNPJ.Text = Mid(Empresa.CGC, 1, 14)
+		txtCNPJ.Text = Empresa.CGC
 		txtInscricaoEstadual.Text = Empresa.InscricaoEstadual
 		txt_distribuidora.Text = Empresa.Distribuidora
 		If Empresa.Inativo = True Then

@@ -61,13 +61,21 @@ Public Class CadastrosTest
                  xTela.txt_bairro.Text = "CENTRO"
                  xTela.txt_cidade.Text = "TRINDADE"
                  xTela.txt_estado.Text = "GO"
-                 xTela.txtCEP.Text = "75380000"
-                 xTela.txtCNPJ.Text = "11222333000181"
+                 ' CEP and CNPJ masked, as leaving their boxes leaves them.
+                 xTela.txtCEP.Text = "75.380-000"
+                 xTela.txtCNPJ.Text = "11.222.333/0001-81"
                  xTela.txtInscricaoEstadual.Text = "101010"
                  xTela.txt_distribuidora.Text = "BR"
                  xTela.cmd_ok.PerformClick()
+
+                 ' Shown again from the table and altered, it keeps the whole CNPJ.
+                 xTela.cmd_primeiro.PerformClick()
+                 xTela.cmd_alterar.PerformClick()
+                 xTela.txt_distribuidora.Text = "IPIRANGA"
+                 xTela.cmd_ok.PerformClick()
              End Sub)
-        Assert.Equal("POSTO MODELO", Ambiente.Executa("SELECT Nome FROM Empresas WHERE Codigo = 1 AND Inativo = 0"))
+        Assert.Equal("POSTO MODELO|75.380-000|11.222.333/0001-81|IPIRANGA",
+                     Ambiente.Executa("SELECT Nome || '|' || CEP || '|' || Cgc || '|' || Distribuidora FROM Empresas WHERE Codigo = 1 AND Inativo = 0"))
         Assert.Empty(Telas.Caixas)
     End Sub
 
@@ -87,6 +95,21 @@ Public Class CadastrosTest
              End Sub)
         Assert.Equal("OPERADOR", Ambiente.Executa("SELECT Nome FROM Usuario WHERE Codigo = 1 AND Situacao = 'A' AND [Tipo de Acesso] = 4"))
         Assert.Empty(Telas.Caixas)
+    End Sub
+
+    <Fact>
+    Public Sub UsuarioSemHoraDeSaidaNaoEGravado()
+        Abre(Function() New cadastro_usuario,
+             Sub(xTela)
+                 xTela.cmd_novo.PerformClick()
+                 xTela.txt_nome.Text = "OPERADOR"
+                 xTela.msk_hora_entrada.CtlText = "08:00"
+                 xTela.cbo_nivel_acesso.SelectedIndex = 4
+                 xTela.txt_senha.Text = "ABC"
+                 xTela.cmd_ok.PerformClick()
+             End Sub)
+        Assert.Equal({"Atenção!"}, Telas.Caixas)
+        Assert.Equal(0L, Ambiente.Executa("SELECT COUNT(1) FROM Usuario"))
     End Sub
 
     <Fact>
