@@ -95,9 +95,12 @@ CREATE TABLE Baixa_Cheque (
     [CPF CNPJ] TEXT COLLATE NOCASE, Emitente TEXT COLLATE NOCASE, Telefone TEXT COLLATE NOCASE, Valor CURRENCY, [DATA DE EMISSAO] DATETIME
 );
 
--- As linhas para as quais as constantes do programa apontam.
+-- As linhas para as quais as constantes do programa apontam e os sexos que a tela de clientes
+-- oferece (nenhuma tela do programa mantém a tabela Sexo).
 INSERT INTO TipoPessoa (Codigo, Nome) VALUES (1, 'Física');
 INSERT INTO TipoPessoa (Codigo, Nome) VALUES (2, 'Jurídica');
+INSERT INTO Sexo (Codigo, Nome) VALUES (1, 'Masculino');
+INSERT INTO Sexo (Codigo, Nome) VALUES (2, 'Feminino');
 INSERT INTO Sexo (Codigo, Nome) VALUES (3, 'Dados não informados');
 INSERT INTO EstadoCivil (Codigo, Nome) VALUES (6, 'Dados não informados');
 INSERT INTO TipoTelefone (Codigo, Nome) VALUES (6, 'Dados não informados');

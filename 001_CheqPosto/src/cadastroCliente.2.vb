@@ -167,6 +167,11 @@ Partial Friend Class cadastroCliente
         End If
 
     End Sub
+    Private Sub dtgTelefoneReferencia_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles dtgTelefone.Enter, dtgReferencia.Enter
+        ' Mono's grid, when entered, edits its current cell without beginning the new row of an empty
+        ' grid, and drops what is typed there; the cell set again begins it.
+        CType(sender, DataGrid).CurrentCell = CType(sender, DataGrid).CurrentCell
+    End Sub
     Private Sub AtualizaTabela()
 
         Try

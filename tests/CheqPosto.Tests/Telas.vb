@@ -91,6 +91,17 @@ Public Module Telas
     End Sub
 
     ''' <summary>
+    ''' A click of the left button at (pX, pY) on pControle, which takes the focus first, as under
+    ''' the mouse.
+    ''' </summary>
+    Public Sub Clique(ByVal pControle As Control, ByVal pX As Integer, ByVal pY As Integer)
+        pControle.Focus()
+        Dim xBotao As New MouseEventArgs(MouseButtons.Left, 1, pX, pY, 0)
+        Evento(pControle, "OnMouseDown", xBotao)
+        Evento(pControle, "OnMouseUp", xBotao)
+    End Sub
+
+    ''' <summary>
     ''' The window activated, as a window manager does when it gets the focus (Xvfb has none).
     ''' </summary>
     Public Sub Ativa(ByVal pForm As Form)

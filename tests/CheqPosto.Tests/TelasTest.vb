@@ -102,14 +102,18 @@ Public Class TelasTest
     End Sub
 
     <Fact>
-    Public Sub ClienteIncluiPessoaFisicaComEnderecoTelefoneEReferencia()
-        Ambiente.Executa("INSERT INTO TipoTelefone VALUES (1, 'Residencial')")
+    Public Sub ClienteIncluiPessoaFisicaComEnderecoTelefonesEReferencia()
+        ' Another customer, the one the screen opens on.
+        Ambiente.Executa("INSERT INTO TipoTelefone VALUES (1, 'Residencial'); INSERT INTO TipoTelefone VALUES (2, 'Celular');" &
+                         "INSERT INTO Pessoa VALUES (100001, 'JOSE LIMA', '', 0, 1, 1, '2026-01-05 00:00:00', NULL, '', 'B', 'S', 30, 1000);" &
+                         "INSERT INTO PessoaFisica VALUES (100001, NULL, 1, '52998224725', '7654321', 'SSP', 1000, 6, '', '', '');" &
+                         "INSERT INTO Endereco VALUES (100001, 1, 'RUA 2', 'CENTRO', 'TRINDADE', 'GO', '75380000', 1)")
         Telas.NaTela(Sub()
                          Telas.AoAbrir("cadastroCliente",
                              Sub(f)
                                  Dim xTela As cadastroCliente = f
                                  xTela.BtnNovo.PerformClick()
-                                 Assert.Equal("100001", xTela.txtCodigo.Text)
+                                 Assert.Equal("100002", xTela.txtCodigo.Text)
                                  xTela.txtNome.Text = "MARIA SOUZA"
                                  xTela.txtLogradouro.Text = "RUA 1"
                                  xTela.txtBairro.Text = "CENTRO"
@@ -128,33 +132,64 @@ Public Class TelasTest
                                  xTela.txtRendaMensal.Text = "2.000,00"
                                  xTela.cboEstadoCivil.SelectedIndex = 0
 
-                                 ' The phone's type is chosen in its cell's combo, kept as its code and read
-                                 ' through the grid as its name.
-                                 Dim xTelefone As DataRowView = CType(xTela.dtgTelefone.DataSource, DataView).AddNew()
-                                 xTelefone("Telefone") = "6233334444"
-                                 xTelefone.EndEdit()
+                                 ' Phones and a reference typed cell by cell, each phone's type chosen in its
+                                 ' cell's combo, the next row reached with a click.
                                  xTela.tabDados.SelectedIndex = 2
-                                 xTela.dtgTelefone.CurrentCell = New DataGridCell(0, 1)
-                                 Dim xTipo As DataGridCombobox.DataGridComboBoxColumn = xTela.dtgTelefone.TableStyles(0).GridColumnStyles(1)
-                                 xTipo.ColumnComboBox.SelectedIndex = xTipo.ColumnComboBox.FindStringExact("Residencial")
-                                 xTela.dtgTelefone.CurrentCell = New DataGridCell(0, 0)
-                                 Assert.Equal("Residencial", xTela.dtgTelefone.Item(0, 1))
-                                 CType(xTela.dtgReferencia.DataSource, DataSet).Tables("Referencia").Rows.Add("JOSE SOUZA", "6299990000", "IRMÃO")
+                                 Telefone(xTela, 0, "6233334444", "Residencial")
+                                 Telefone(xTela, 1, "62999998888", "Celular")
+                                 xTela.tabDados.SelectedIndex = 3
+                                 Celula(xTela.dtgReferencia, 0, 0, "JOSE SOUZA")
+                                 Celula(xTela.dtgReferencia, 0, 1, "6299990000")
+                                 Celula(xTela.dtgReferencia, 0, 2, "IRMÃO")
 
+                                 ' Ok takes the focus from the grid, as a click on it does.
+                                 xTela.btnOk.Focus()
                                  xTela.btnOk.PerformClick()
-                                 Assert.Equal("100001", xTela.txtCodigo.Text)
+                                 Assert.Equal("100002", xTela.txtCodigo.Text)
                                  Assert.Equal("111.444.777-35", xTela.txtCPF.Text)
                                  Assert.Equal("1.500,00", xTela.txtLimiteCredito.Text)
-                                 Assert.Equal("Dados não informados", xTela.cboSexo.Text)
+                                 Assert.Equal("Masculino", xTela.cboSexo.Text)
+
+                                 ' The customer shown before gets a phone too.
+                                 xTela.btnPrimeiro.PerformClick()
+                                 xTela.btnAlterar.PerformClick()
+                                 xTela.tabDados.SelectedIndex = 2
+                                 Telefone(xTela, 0, "6230001000", "Celular")
+                                 xTela.btnOk.Focus()
+                                 xTela.btnOk.PerformClick()
                                  xTela.Close()
                              End Sub)
                          Telas.Principal.Button2.PerformClick()
                      End Sub)
         Assert.Empty(Telas.Caixas)
-        Assert.Equal("11144477735", Ambiente.Executa("SELECT CPF FROM PessoaFisica WHERE Codigo = 100001"))
-        Assert.Equal("75380000", Ambiente.Executa("SELECT CEP FROM Endereco WHERE Codigo = 100001 AND Ordem = 1"))
-        Assert.Equal(1L, Ambiente.Executa("SELECT Tipo FROM Telefone WHERE Codigo = 100001 AND Telefone = '6233334444'"))
-        Assert.Equal("JOSE SOUZA", Ambiente.Executa("SELECT Nome FROM Referencia WHERE Codigo = 100001"))
+        Assert.Equal("11144477735", Ambiente.Executa("SELECT CPF FROM PessoaFisica WHERE Codigo = 100002"))
+        Assert.Equal("75380000", Ambiente.Executa("SELECT CEP FROM Endereco WHERE Codigo = 100002 AND Ordem = 1"))
+        Assert.Equal("1 6233334444 1|2 62999998888 2", Ambiente.Executa("SELECT group_concat(Ordem || ' ' || Telefone || ' ' || Tipo, '|') FROM Telefone WHERE Codigo = 100002"))
+        Assert.Equal("JOSE SOUZA", Ambiente.Executa("SELECT Nome FROM Referencia WHERE Codigo = 100002"))
+        Assert.Equal("6230001000 2", Ambiente.Executa("SELECT Telefone || ' ' || Tipo FROM Telefone WHERE Codigo = 100001"))
+    End Sub
+
+    Private Sub Telefone(ByVal pTela As cadastroCliente, ByVal pLinha As Integer, ByVal pTelefone As String, ByVal pTipo As String)
+        Celula(pTela.dtgTelefone, pLinha, 0, pTelefone)
+        Celula(pTela.dtgTelefone, pLinha, 1)
+        Dim xTipo As DataGridCombobox.DataGridComboBoxColumn = pTela.dtgTelefone.TableStyles(0).GridColumnStyles(1)
+        xTipo.ColumnComboBox.SelectedIndex = xTipo.ColumnComboBox.FindStringExact(pTipo)
+        Celula(pTela.dtgTelefone, pLinha + 1, 0)
+    End Sub
+
+    ''' <summary>
+    ''' A click on a cell of pGrade and, when pTexto is given, pTexto typed into the edit box that the
+    ''' click shows.
+    ''' </summary>
+    Private Sub Celula(ByVal pGrade As DataGrid, ByVal pLinha As Integer, ByVal pColuna As Integer, Optional ByVal pTexto As String = Nothing)
+        Dim xCelula As Drawing.Rectangle = pGrade.GetCellBounds(pLinha, pColuna)
+        Telas.Clique(pGrade, xCelula.X + xCelula.Width \ 2, xCelula.Y + xCelula.Height \ 2)
+        If pTexto Is Nothing Then Return
+        Dim xCaixa As TextBox = pGrade.Controls.OfType(Of TextBox)().First(Function(c) c.Visible)
+        For Each xLetra As Char In pTexto
+            Telas.Tecla(xCaixa, xLetra)
+            xCaixa.SelectedText = xLetra
+        Next
     End Sub
 
 End Class
