@@ -86,30 +86,20 @@ Public Class CadastrosTest
                  xTela.cmd_novo.PerformClick()
                  xTela.txt_nome.Text = "OPERADOR"
                  xTela.msk_hora_entrada.CtlText = "08:00"
-                 xTela.msk_hora_saida.CtlText = "18:30"
                  xTela.cbo_nivel_acesso.SelectedIndex = 4
                  xTela.txt_senha.Text = "ABC"
+                 ' An empty exit hour is answered with the screen's own message, and nothing is saved.
+                 xTela.cmd_ok.PerformClick()
+                 Assert.Equal({"Atenção!"}, Telas.Caixas)
+                 Assert.Equal(0L, Ambiente.Executa("SELECT COUNT(1) FROM Usuario"))
+
+                 xTela.msk_hora_saida.CtlText = "18:30"
                  xTela.cmd_ok.PerformClick()
                  Assert.Equal("18:30", xTela.msk_hora_saida.defaultText)
                  Assert.Equal("ABC", xTela.txt_senha.Text)
              End Sub)
         Assert.Equal("OPERADOR", Ambiente.Executa("SELECT Nome FROM Usuario WHERE Codigo = 1 AND Situacao = 'A' AND [Tipo de Acesso] = 4"))
-        Assert.Empty(Telas.Caixas)
-    End Sub
-
-    <Fact>
-    Public Sub UsuarioSemHoraDeSaidaNaoEGravado()
-        Abre(Function() New cadastro_usuario,
-             Sub(xTela)
-                 xTela.cmd_novo.PerformClick()
-                 xTela.txt_nome.Text = "OPERADOR"
-                 xTela.msk_hora_entrada.CtlText = "08:00"
-                 xTela.cbo_nivel_acesso.SelectedIndex = 4
-                 xTela.txt_senha.Text = "ABC"
-                 xTela.cmd_ok.PerformClick()
-             End Sub)
         Assert.Equal({"Atenção!"}, Telas.Caixas)
-        Assert.Equal(0L, Ambiente.Executa("SELECT COUNT(1) FROM Usuario"))
     End Sub
 
     <Fact>
