@@ -95,6 +95,7 @@ Partial Friend Class cadastroCliente
     Private Sub AtualizaDataGridReferencia(ByVal pCodigo As Integer)
 
         'Cria dataGridReferencia
+        EscondeCaixasDaGrade(dtgReferencia)
         ' Source and member are set in one call: set one after the other, Mono's DataGrid drops the
         ' columns of the designer's table style when the grid is bound a second time.
         dtgReferencia.SetDataBinding(Referencia.MontaDS("SELECT Nome, Telefone, [Grau de Relacionamento] FROM Referencia WHERE Codigo = " & CStr(pCodigo) & " ORDER BY Ordem"), "Referencia")
@@ -114,6 +115,7 @@ Partial Friend Class cadastroCliente
     Private Sub AtualizaDataGridTelefone(ByVal pCodigo As Integer)
 
         'Cria dataGridTelefone
+        EscondeCaixasDaGrade(dtgTelefone)
         Dim lLinha As Short
         Dim DataGridTableStyle1 As New DataGridTableStyle
 
@@ -171,6 +173,14 @@ Partial Friend Class cadastroCliente
         ' Mono's grid, when entered, edits its current cell without beginning the new row of an empty
         ' grid, and drops what is typed there; the cell set again begins it.
         CType(sender, DataGrid).CurrentCell = CType(sender, DataGrid).CurrentCell
+    End Sub
+    Private Sub EscondeCaixasDaGrade(ByVal pGrade As DataGrid)
+        ' Mono's grid leaves the edit box of the cell last edited shown when it is bound again or its
+        ' styles are replaced, and cannot hide it while its tab is hidden: the box would stand, with
+        ' the old text, over the next record's cells and take their clicks and keys.
+        For Each xCaixa As Control In pGrade.Controls
+            If TypeOf xCaixa Is TextBox Or TypeOf xCaixa Is ComboBox Then xCaixa.Visible = False
+        Next
     End Sub
     Private Sub AtualizaTabela()
 

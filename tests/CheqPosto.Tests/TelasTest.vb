@@ -114,23 +114,7 @@ Public Class TelasTest
                                  Dim xTela As cadastroCliente = f
                                  xTela.BtnNovo.PerformClick()
                                  Assert.Equal("100002", xTela.txtCodigo.Text)
-                                 xTela.txtNome.Text = "MARIA SOUZA"
-                                 xTela.txtLogradouro.Text = "RUA 1"
-                                 xTela.txtBairro.Text = "CENTRO"
-                                 xTela.txtCidade.Text = "TRINDADE"
-                                 xTela.txtUF.Text = "GO"
-                                 xTela.txtCEP.Text = "75.380-000"
-                                 xTela.cboTipoCliente.SelectedIndex = 0
-                                 xTela.txtCondicao.Text = "B"
-                                 xTela.cboAprovado.SelectedIndex = 0
-                                 xTela.txtPrazo.Text = "30"
-                                 xTela.txtLimiteCredito.Text = "1.500,00"
-                                 xTela.txtCPF.Text = "111.444.777-35"
-                                 xTela.cboSexo.SelectedIndex = 0
-                                 xTela.txtRG.Text = "1234567"
-                                 xTela.txtOrgaoEmissor.Text = "SSP"
-                                 xTela.txtRendaMensal.Text = "2.000,00"
-                                 xTela.cboEstadoCivil.SelectedIndex = 0
+                                 Dados(xTela, "MARIA SOUZA", "111.444.777-35")
 
                                  ' Phones and a reference typed cell by cell, each phone's type chosen in its
                                  ' cell's combo, the next row reached with a click.
@@ -150,6 +134,31 @@ Public Class TelasTest
                                  Assert.Equal("1.500,00", xTela.txtLimiteCredito.Text)
                                  Assert.Equal("Masculino", xTela.cboSexo.Text)
 
+                                 ' The next one added gets what is typed for it, through no box left from
+                                 ' the cells edited before.
+                                 xTela.BtnNovo.PerformClick()
+                                 Dados(xTela, "PEDRO ALVES", "390.533.447-05")
+                                 xTela.tabDados.SelectedIndex = 2
+                                 Telefone(xTela, 0, "6240041234", "Residencial")
+                                 xTela.tabDados.SelectedIndex = 3
+                                 Celula(xTela.dtgReferencia, 0, 0, "ANA LIMA")
+                                 Celula(xTela.dtgReferencia, 0, 1, "6232221111")
+                                 Celula(xTela.dtgReferencia, 0, 2, "MAE")
+                                 xTela.btnOk.Focus()
+                                 xTela.btnOk.PerformClick()
+
+                                 ' Typed and cancelled, it is shown over no record.
+                                 xTela.BtnNovo.PerformClick()
+                                 xTela.tabDados.SelectedIndex = 2
+                                 Celula(xTela.dtgTelefone, 0, 0, "6299998888")
+                                 xTela.tabDados.SelectedIndex = 3
+                                 Celula(xTela.dtgReferencia, 0, 0, "PAULO")
+                                 xTela.btnCancelar.PerformClick()
+                                 xTela.tabDados.SelectedIndex = 2
+                                 SoOsDoRegistro(xTela.dtgTelefone)
+                                 xTela.tabDados.SelectedIndex = 3
+                                 SoOsDoRegistro(xTela.dtgReferencia)
+
                                  ' The customer shown before gets a phone too.
                                  xTela.btnPrimeiro.PerformClick()
                                  xTela.btnAlterar.PerformClick()
@@ -166,7 +175,42 @@ Public Class TelasTest
         Assert.Equal("75380000", Ambiente.Executa("SELECT CEP FROM Endereco WHERE Codigo = 100002 AND Ordem = 1"))
         Assert.Equal("1 6233334444 1|2 62999998888 2", Ambiente.Executa("SELECT group_concat(Ordem || ' ' || Telefone || ' ' || Tipo, '|') FROM Telefone WHERE Codigo = 100002"))
         Assert.Equal("JOSE SOUZA", Ambiente.Executa("SELECT Nome FROM Referencia WHERE Codigo = 100002"))
+        Assert.Equal("6240041234 1", Ambiente.Executa("SELECT group_concat(Telefone || ' ' || Tipo, '|') FROM Telefone WHERE Codigo = 100003"))
+        Assert.Equal("ANA LIMA 6232221111 MAE", Ambiente.Executa("SELECT group_concat(Nome || ' ' || Telefone || ' ' || [Grau de Relacionamento], '|') FROM Referencia WHERE Codigo = 100003"))
         Assert.Equal("6230001000 2", Ambiente.Executa("SELECT Telefone || ' ' || Tipo FROM Telefone WHERE Codigo = 100001"))
+    End Sub
+
+    Private Sub Dados(ByVal pTela As cadastroCliente, ByVal pNome As String, ByVal pCPF As String)
+        pTela.txtNome.Text = pNome
+        pTela.txtLogradouro.Text = "RUA 1"
+        pTela.txtBairro.Text = "CENTRO"
+        pTela.txtCidade.Text = "TRINDADE"
+        pTela.txtUF.Text = "GO"
+        pTela.txtCEP.Text = "75.380-000"
+        pTela.cboTipoCliente.SelectedIndex = 0
+        pTela.txtCondicao.Text = "B"
+        pTela.cboAprovado.SelectedIndex = 0
+        pTela.txtPrazo.Text = "30"
+        pTela.txtLimiteCredito.Text = "1.500,00"
+        pTela.txtCPF.Text = pCPF
+        pTela.cboSexo.SelectedIndex = 0
+        pTela.txtRG.Text = "1234567"
+        pTela.txtOrgaoEmissor.Text = "SSP"
+        pTela.txtRendaMensal.Text = "2.000,00"
+        pTela.cboEstadoCivil.SelectedIndex = 0
+    End Sub
+
+    ''' <summary>
+    ''' No edit box shown over pGrade holds a text that none of its cells holds.
+    ''' </summary>
+    Private Sub SoOsDoRegistro(ByVal pGrade As DataGrid)
+        Dim xTextos As New List(Of String) From {""}
+        For xLinha As Integer = 0 To pGrade.BindingContext(pGrade.DataSource, pGrade.DataMember).Count - 1
+            For xColuna As Integer = 0 To pGrade.TableStyles(0).GridColumnStyles.Count - 1
+                xTextos.Add(Convert.ToString(pGrade(xLinha, xColuna)))
+            Next
+        Next
+        Assert.All(pGrade.Controls.OfType(Of TextBox)().Where(Function(c) c.Visible), Sub(c) Assert.Contains(c.Text, xTextos))
     End Sub
 
     Private Sub Telefone(ByVal pTela As cadastroCliente, ByVal pLinha As Integer, ByVal pTelefone As String, ByVal pTipo As String)
@@ -178,14 +222,17 @@ Public Class TelasTest
     End Sub
 
     ''' <summary>
-    ''' A click on a cell of pGrade and, when pTexto is given, pTexto typed into the edit box that the
-    ''' click shows.
+    ''' A click on a cell of pGrade, taken by what stands under its centre as under the mouse, and,
+    ''' when pTexto is given, pTexto typed into the edit box that then has the focus.
     ''' </summary>
     Private Sub Celula(ByVal pGrade As DataGrid, ByVal pLinha As Integer, ByVal pColuna As Integer, Optional ByVal pTexto As String = Nothing)
         Dim xCelula As Drawing.Rectangle = pGrade.GetCellBounds(pLinha, pColuna)
-        Telas.Clique(pGrade, xCelula.X + xCelula.Width \ 2, xCelula.Y + xCelula.Height \ 2)
+        Dim xCentro As New Drawing.Point(xCelula.X + xCelula.Width \ 2, xCelula.Y + xCelula.Height \ 2)
+        Dim xAlvo As Control = If(pGrade.GetChildAtPoint(xCentro, GetChildAtPointSkip.Invisible), pGrade)
+        Dim xPonto As Drawing.Point = xAlvo.PointToClient(pGrade.PointToScreen(xCentro))
+        Telas.Clique(xAlvo, xPonto.X, xPonto.Y)
         If pTexto Is Nothing Then Return
-        Dim xCaixa As TextBox = pGrade.Controls.OfType(Of TextBox)().First(Function(c) c.Visible)
+        Dim xCaixa As TextBox = pGrade.FindForm().ActiveControl
         For Each xLetra As Char In pTexto
             Telas.Tecla(xCaixa, xLetra)
             xCaixa.SelectedText = xLetra
