@@ -251,7 +251,7 @@ Module FuncoesDiversas
 
             If xDelimitador = 1 Then
 
-                If xString2 = "True" Then
+                If xString1 = "True" Then
 
                     gSQL = gSQL & CStr(1) & xString2
 

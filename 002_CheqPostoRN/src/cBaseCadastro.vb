@@ -131,14 +131,14 @@ Public MustInherit Class cBaseCadastro
 			cmd = ComandoParametros(pSQL, pValor)
 			drTabela = cmd.ExecuteReader
 			If drTabela.Read Then
-				bRetorno = True
 				AtribuiValor()
+				bRetorno = True
 			End If
-			drTabela.Close()
 
 		Catch e As Exception
 			MessageBox.Show(Err.Description, "Erro: Localizar", MessageBoxButtons.OK, MessageBoxIcon.Error)
 		Finally
+			If drTabela IsNot Nothing Then drTabela.Close()
 			cmd.Dispose()
 		End Try
 

@@ -152,12 +152,15 @@ Public Class cConfiguracaoPesquisa
     Private Function Localizar() As Boolean
         Localizar = False
 
-        If AtualizaDataReader(1) Then
-            Localizar = True
-            Call AtribuiValor()
-        End If
-        drTabela.Close()
-        cmd.Dispose()
+        Try
+            If AtualizaDataReader(1) Then
+                Localizar = True
+                Call AtribuiValor()
+            End If
+        Finally
+            If drTabela IsNot Nothing Then drTabela.Close()
+            cmd.Dispose()
+        End Try
     End Function
 
 End Class

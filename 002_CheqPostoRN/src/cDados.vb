@@ -52,12 +52,15 @@ Public Class cDados
 
         vSQL = " WHERE Codigo = " & nCodigo
         gSQL = PreparaSQL(vSQL, "")
-        If Localizar(1) Then
-            LocalizarCodigo = True
-            Call AtribuiValor()
-        End If
-        drTabela.Close()
-        cmd.Dispose()
+        Try
+            If Localizar(1) Then
+                LocalizarCodigo = True
+                Call AtribuiValor()
+            End If
+        Finally
+            If drTabela IsNot Nothing Then drTabela.Close()
+            cmd.Dispose()
+        End Try
     End Function
 
     Public Function Incluir() As Boolean

@@ -309,13 +309,16 @@ Public Class cEmpresa
     Private Function Localizar() As Boolean
         Localizar = False
 
-        If AtualizaRecordset(1) Then
-            Localizar = True
-            Call AtribuiValor()
-        End If
-        drTabela.Close()
-        cmd.Cancel()
-        cmd.Dispose()
+        Try
+            If AtualizaRecordset(1) Then
+                Localizar = True
+                Call AtribuiValor()
+            End If
+        Finally
+            If drTabela IsNot Nothing Then drTabela.Close()
+            cmd.Cancel()
+            cmd.Dispose()
+        End Try
     End Function
 
 End Class

@@ -130,10 +130,10 @@ Public Class cEndereco
         Try
 
             'Define Número de novo ENDEREÇO
-            mOrdem = QuantidadeEndereco(mCodigo) + 1
+            mOrdem = LeTotal(ComandoParametros("SELECT MAX(Ordem) AS Total FROM Endereco WHERE Codigo = ? AND Ordem < 9999", mCodigo), "Incluir") + 1
 
-            ' Ordem is the customer's row count plus one. For example, with 3 rows the new one
-            ' gets 4. It follows the highest Ordem only while values run from 1 to n without gaps.
+            ' Ordem follows the customer's highest below 9999 (the bound of LocalizarUltimo), so
+            ' with rows at Ordem 1 and 3 the new one gets 4.
             gSQL = "INSERT INTO Endereco ( Codigo, Ordem, Logradouro, Bairro, Cidade, "
             gSQL = gSQL & "UF, CEP, Empresa ) VALUES ( ?, ?, ?, ?, ?, ?, ?, ? )"
 
@@ -262,27 +262,30 @@ Public Class cEndereco
         sqlCon = sqlCon & " AND Ordem = " & CStr(pOrdem)
 
         gSQL = PreparaSQL(sqlCon, "")
-        If LeDataReader() Then
-            If mLogradouro <> drTabela("Logradouro") Then
-                EnderecoAlterado = True
+        Try
+            If LeDataReader() Then
+                If mLogradouro <> drTabela("Logradouro") Then
+                    EnderecoAlterado = True
+                End If
+                If mBairro <> drTabela("Bairro") Then
+                    EnderecoAlterado = True
+                End If
+                If mCidade <> drTabela("Cidade") Then
+                    EnderecoAlterado = True
+                End If
+                If mUF <> drTabela("UF") Then
+                    EnderecoAlterado = True
+                End If
+                If mCEP <> drTabela("CEP") Then
+                    EnderecoAlterado = True
+                End If
             End If
-            If mBairro <> drTabela("Bairro") Then
-                EnderecoAlterado = True
-            End If
-            If mCidade <> drTabela("Cidade") Then
-                EnderecoAlterado = True
-            End If
-            If mUF <> drTabela("UF") Then
-                EnderecoAlterado = True
-            End If
-            If mCEP <> drTabela("CEP") Then
-                EnderecoAlterado = True
-            End If
-        End If
-        ' drTabela and cmd are closed here because the next query reuses them on gConn.
-        drTabela.Close()
-        cmd.Cancel()
-        cmd.Dispose()
+        Finally
+            ' drTabela and cmd are closed here because the next query reuses them on gConn.
+            If drTabela IsNot Nothing Then drTabela.Close()
+            cmd.Cancel()
+            cmd.Dispose()
+        End Try
     End Function
 
     Public Function QuantidadeEndereco(ByVal pCodigo As Integer) As Short
@@ -299,7 +302,7 @@ Public Class cEndereco
                 QuantidadeEndereco = drTabela("Total")
             End If
         End If
-        drTabela.Close()
+        If drTabela IsNot Nothing Then drTabela.Close()
         cmd.Cancel()
         cmd.Dispose()
     End Function
@@ -341,14 +344,17 @@ Public Class cEndereco
     ''' </summary>
     Private Function Localizar() As Boolean
         Localizar = False
-        If AtualizaRecordset(1) Then
-            Localizar = True
-            Call AtribuiValor()
-        End If
+        Try
+            If AtualizaRecordset(1) Then
+                Localizar = True
+                Call AtribuiValor()
+            End If
 
-        drTabela.Close()
-        cmd.Cancel()
-        cmd.Dispose()
+        Finally
+            If drTabela IsNot Nothing Then drTabela.Close()
+            cmd.Cancel()
+            cmd.Dispose()
+        End Try
     End Function
 
 End Class

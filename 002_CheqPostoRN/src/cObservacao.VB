@@ -194,10 +194,10 @@ Public Class cObservacao
             drTabela = cmd.ExecuteReader()
             If pLeRegistro Then
                 If drTabela.Read Then
-                    pRetorno = True
                     If pAtribuiValor Then
                         AtribuiValor()
                     End If
+                    pRetorno = True
                 End If
             Else
                 pRetorno = True
@@ -206,7 +206,7 @@ Public Class cObservacao
             MessageBox.Show(Err.Description, "Erro: AtualizaRecordset", MessageBoxButtons.OK, MessageBoxIcon.Error)
         Finally
             If pFecha Then
-                drTabela.Close()
+                If drTabela IsNot Nothing Then drTabela.Close()
                 cmd.Dispose()
             End If
         End Try

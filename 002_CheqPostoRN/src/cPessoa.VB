@@ -423,7 +423,7 @@ Public Class cPessoa
             xCod = drTabela("Codigo") + 1
         End If
 
-        drTabela.Close()
+        If drTabela IsNot Nothing Then drTabela.Close()
         cmd.Cancel()
         cmd.Dispose()
 
@@ -484,10 +484,10 @@ Public Class cPessoa
             drTabela = cmd.ExecuteReader()
             If pLeRegistro Then
                 If drTabela.Read Then
-                    pRetorno = True
                     If pAtribuiValor Then
                         AtribuiValor()
                     End If
+                    pRetorno = True
                 End If
             Else
                 pRetorno = True
@@ -496,7 +496,7 @@ Public Class cPessoa
             MessageBox.Show(Err.Description, "Erro: AtualizaRecordset", MessageBoxButtons.OK, MessageBoxIcon.Error)
         Finally
             If pFecha Then
-                drTabela.Close()
+                If drTabela IsNot Nothing Then drTabela.Close()
                 cmd.Dispose()
             End If
         End Try

@@ -330,10 +330,10 @@ Public Class cPessoaFisica
 
             If pLeRegistro = True Then
                 If drTabela.Read Then
-                    Localizar = True
                     If pAtribuiValor Then
                         AtribuiValor()
                     End If
+                    Localizar = True
                 End If
             Else
                 Localizar = True
@@ -343,7 +343,7 @@ Public Class cPessoaFisica
             MessageBox.Show(Err.Description, "Erro: AtualizaRecordset", MessageBoxButtons.OK, MessageBoxIcon.Error)
         Finally
             If pFecha Then
-                drTabela.Close()
+                If drTabela IsNot Nothing Then drTabela.Close()
                 cmd.Dispose()
             End If
         End Try

@@ -274,10 +274,10 @@ Public Class cPessoaJuridica
 
             If pLeRegistro = True Then
                 If drTabela.Read Then
-                    Localizar = True
                     If pAtribuiValor Then
                         AtribuiValor()
                     End If
+                    Localizar = True
                 End If
             Else
                 Localizar = True
@@ -287,7 +287,7 @@ Public Class cPessoaJuridica
             MessageBox.Show(Err.Description, "Erro: AtualizaRecordset", MessageBoxButtons.OK, MessageBoxIcon.Error)
         Finally
             If pFecha Then
-                drTabela.Close()
+                If drTabela IsNot Nothing Then drTabela.Close()
                 cmd.Dispose()
             End If
         End Try

@@ -194,7 +194,8 @@ Public Class cPrograma
 		Dim xFiltro, xTipoOrdem As String
 
 		xFLocaliza = False
-		xFiltro = " WHERE Nome = " & preparaTexto(nNome)
+		' The program's name is its name for the menu, as in LocalizarTipoNome.
+		xFiltro = " WHERE [Nome para Menu] = " & preparaTexto(nNome)
 
 		gSQL = PreparaSQL(xFiltro, "")
 		xFLocaliza = Localizar(1)
@@ -521,14 +522,18 @@ Public Class cPrograma
 		xFLocaliza = False
 		' The fields change only when a row is found. Otherwise they keep the previous record, so
 		' navigation continues from it.
-		If AtualizaRecordset(xQtdRegistro) Then
-			xFLocaliza = True
-			AtribuiValor()
-		End If
+		Try
+			If AtualizaRecordset(xQtdRegistro) Then
+				xFLocaliza = True
+				AtribuiValor()
+			End If
 
-		' Reader and command are closed after every lookup, found or not.
-		drTabela.Close()
-		cmd.Dispose()
+		Finally
+			' Reader and command are closed after every lookup, found or not, and also when a
+			' column cannot be read into its field.
+			If drTabela IsNot Nothing Then drTabela.Close()
+			cmd.Dispose()
+		End Try
 
 		Return xFLocaliza
 	End Function

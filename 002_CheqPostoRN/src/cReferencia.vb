@@ -187,10 +187,10 @@ Public Class cReferencia
 		xFIncluir = False
 		Try
 
-			' This must run before gSQL is built below, because the count query overwrites gSQL.
-			' Any Ordem set by the caller is replaced. With 2 existing references the new one gets
-			' Ordem 3.
-			mOrdem = QuantidadeReferencia(mCodigo) + 1
+			' Any Ordem set by the caller is replaced by the one after the customer's highest below
+			' 9999 (the bound of LocalizarUltimo), so with references at Ordem 1 and 3 the new one
+			' gets Ordem 4.
+			mOrdem = LeTotal(ComandoParametros("SELECT MAX(Ordem) AS Total FROM Referencia WHERE Codigo = ? AND Ordem < 9999", mCodigo), "Incluir") + 1
 
 			gSQL = "INSERT INTO Referencia ( Codigo, Ordem, Nome, Telefone, "
 			gSQL = gSQL & "[Grau de Relacionamento] ) "
@@ -326,7 +326,7 @@ Public Class cReferencia
 		End If
 
 		' Localizar left these open, so this method owns closing them.
-		drTabela.Close()
+		If drTabela IsNot Nothing Then drTabela.Close()
 		cmd.Cancel()
 		cmd.Dispose()
 
@@ -371,8 +371,8 @@ Public Class cReferencia
 
 			If pLeRegistro Then
 				If drTabela.Read Then
-					xFLocaliza = True
 					If pAtribuiValor Then AtribuiValor()
+					xFLocaliza = True
 				End If
 			Else
 				' With no read requested, success only means the query ran. The reader stays
@@ -385,7 +385,7 @@ Public Class cReferencia
 		Finally
 			' When pFecha is False, the caller must close the reader and dispose the command.
 			If pFecha Then
-				drTabela.Close()
+				If drTabela IsNot Nothing Then drTabela.Close()
 				cmd.Dispose()
 			End If
 		End Try

@@ -222,13 +222,16 @@ Public Class cSituacaoChequeDevolvido
 
 		' The row is copied into the properties before the reader is closed below. After the
 		' close, drTabela can no longer be read.
-		If AtualizaRecordset(xQtdRegistro) Then
-			bRetorno = True
-			AtribuiValor()
-		End If
+		Try
+			If AtualizaRecordset(xQtdRegistro) Then
+				bRetorno = True
+				AtribuiValor()
+			End If
 
-		drTabela.Close()
-		cmd.Dispose()
+		Finally
+			If drTabela IsNot Nothing Then drTabela.Close()
+			cmd.Dispose()
+		End Try
 
 		Localizar = bRetorno
 	End Function

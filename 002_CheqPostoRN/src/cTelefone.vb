@@ -119,9 +119,9 @@ Public Class cTelefone
 		Dim bRetorno As Boolean = False
 
 		Try
-			' The next Ordem is the current count plus one, so with three phones stored the new
-			' one gets 4. This matches only while the existing orders run 1..n without gaps.
-			mOrdem = QuantidadeTelefone(mCodigo) + 1
+			' The next Ordem follows the customer's highest, so with phones at Ordem 1 and 3 the
+			' new one gets 4.
+			mOrdem = LeTotal(ComandoParametros("SELECT MAX(Ordem) AS Total FROM Telefone WHERE Codigo = ?", mCodigo), "Incluir") + 1
 
 			gSQL = "INSERT INTO Telefone ( Codigo, Ordem, Tipo, Telefone, Empresa ) VALUES ( "
 			sqlNumero(1, mCodigo, ", ")
@@ -212,7 +212,7 @@ Public Class cTelefone
 				bRetorno = drTabela.Item("Total")
 			End If
 		End If
-		drTabela.Close()
+		If drTabela IsNot Nothing Then drTabela.Close()
 		cmd.Cancel()
 		cmd.Dispose()
 
@@ -252,8 +252,8 @@ Public Class cTelefone
 
 			If pLeRegistro Then
 				If drTabela.Read Then
-					bRetorno = True
 					If pAtribuiValor Then AtribuiValor()
+					bRetorno = True
 				End If
 			Else
 				bRetorno = True
@@ -263,7 +263,7 @@ Public Class cTelefone
 			MessageBox.Show(Err.Description, "Erro: AtualizaRecordset", MessageBoxButtons.OK, MessageBoxIcon.Error)
 		Finally
 			If pFecha Then
-				drTabela.Close()
+				If drTabela IsNot Nothing Then drTabela.Close()
 				cmd.Dispose()
 			End If
 		End Try

@@ -364,13 +364,16 @@ Public Class cUsuario
 
         Localizar = False
 
-        If AtualizaRecordset(CInt(1)) = True Then
-            Localizar = True         'Success, a record was found!
-            Call AtribuiValor()
-        End If
+        Try
+            If AtualizaRecordset(CInt(1)) = True Then
+                Localizar = True         'Success, a record was found!
+                Call AtribuiValor()
+            End If
 
-        drTabela.Close()
-        cmd.Dispose()
+        Finally
+            If drTabela IsNot Nothing Then drTabela.Close()
+            cmd.Dispose()
+        End Try
 
     End Function
 

@@ -79,6 +79,73 @@ Public Class ClassesTest
         Assert.False(xMenu.ExisteProgramaUsuario(1, "CA", "Bancos"))
     End Sub
 
+    ''' <summary>
+    ''' A new phone or reference follows the customer's highest Ordem, where one was left out.
+    ''' </summary>
+    <Fact>
+    Public Sub TelefoneEReferenciaNovosSeguemAMaiorOrdem()
+        Telas.Inicia()
+        Ambiente.Executa("INSERT INTO Telefone VALUES (100001, 1, 6, '6233331111', 1); INSERT INTO Telefone VALUES (100001, 3, 6, '6233333333', 1);" &
+                         "INSERT INTO Referencia VALUES (100001, 2, 'ANA', '6232221111', 'MAE')")
+        Telas.NaTela(Sub()
+                         Assert.True(New cTelefone With {.Codigo = 100001, .Tipo = 6, .Fone = "6299998888", .Empresa = 1}.Incluir())
+                         Assert.True(New cReferencia With {.Codigo = 100001, .Nome = "RUI", .Telefone = "6230001000", .GrauRelacionamento = "IRMAO"}.Incluir())
+                     End Sub)
+        Assert.Equal(4L, Ambiente.Executa("SELECT Ordem FROM Telefone WHERE Telefone = '6299998888'"))
+        Assert.Equal(3L, Ambiente.Executa("SELECT Ordem FROM Referencia WHERE Nome = 'RUI'"))
+    End Sub
+
+    <Fact>
+    Public Sub ProgramaLocalizaPeloNomeParaMenu()
+        Telas.Inicia()
+        Ambiente.Executa("INSERT INTO Programa VALUES ('CA', 'Cadastro de Bancos', 'Bancos', 'cadastro_banco', 'S', '', 1)")
+        Telas.NaTela(Sub()
+                         Dim xPrograma As New cPrograma
+                         Assert.True(xPrograma.LocalizarNome("Bancos"))
+                         Assert.Equal("cadastro_banco", xPrograma.NomenoDisco)
+                     End Sub)
+        Assert.Empty(Telas.Caixas)
+    End Sub
+
+    ''' <summary>
+    ''' A lookup whose query fails, the first of its object too, shows the error and finds nothing.
+    ''' A row with a Null column is not found, and one that cannot be read leaves no reader open.
+    ''' </summary>
+    <Fact>
+    Public Sub LocalizarQueFalhaNaoAchaNada()
+        Telas.Inicia()
+        Telas.NaTela(Sub() Conectar.FechaConexao())
+        Try
+            Telas.NaTela(Sub()
+                             Assert.False(New cPessoa().LocalizarCodigo(100001))
+                             Assert.False(New cPessoaFisica().LocalizarCodigo(100001))
+                             Assert.False(New cPessoaJuridica().LocalizarCodigo(100001))
+                             Assert.False(New cTelefone().LocalizarCodigo(100001, 1))
+                             Assert.False(New cReferencia().LocalizarCodigo(100001, 1))
+                             Assert.False(New cUsuario().LocalizarCodigo(1))
+                             Assert.False(New cPrograma().LocalizarUltimo())
+                             Assert.False(New cSituacaoChequeDevolvido().LocalizarUltimo())
+                         End Sub)
+        Finally
+            Telas.NaTela(Sub() Conectar.AbreConexao())
+        End Try
+        Assert.Equal(8, Telas.Caixas.Count)
+
+        Telas.Caixas.Clear()
+        Ambiente.Executa("INSERT INTO PessoaFisica VALUES (100001, NULL, 3, '11144477735', NULL, '', 0, 6, '', '', '');" &
+                         "INSERT INTO PessoaJuridica VALUES (100002, '11222333000181', NULL, '', 0, 0, '');" &
+                         "INSERT INTO Programa VALUES ('CA', 'Cadastro de Bancos', 'Bancos', 'cadastro_banco', 'S', NULL, 1)")
+        Telas.NaTela(Sub()
+                         Assert.False(New cPessoaFisica().LocalizarCodigo(100001))
+                         Assert.False(New cPessoaJuridica().LocalizarCodigo(100002))
+                         Assert.Throws(Of InvalidCastException)(Function() New cPrograma().LocalizarUltimo())
+                     End Sub)
+        Assert.Equal({"Erro: AtualizaRecordset", "Erro: AtualizaRecordset"}, Telas.Caixas)
+        ' Another station still writes the table.
+        Ambiente.Executa("DELETE FROM Programa")
+        Assert.Equal(0L, Ambiente.Executa("SELECT COUNT(1) FROM Programa"))
+    End Sub
+
     <Fact>
     Public Sub ChequesEmAbertoSomamOsQueVencemDaDataEmDiante()
         Dim xHoje As String = Today.ToString("yyyy-MM-dd")

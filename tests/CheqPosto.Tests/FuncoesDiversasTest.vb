@@ -7,9 +7,9 @@ Imports CheqPostoRN
 <Collection("Programa")>
 Public Class FuncoesDiversasTest
 
-    Private Function Monta(ByVal pMonta As Action) As String
-        FuncoesDiversas.bdAccess = True
-        FuncoesDiversas.bdSqlServer = False
+    Private Function Monta(ByVal pMonta As Action, Optional ByVal pSqlServer As Boolean = False) As String
+        FuncoesDiversas.bdAccess = Not pSqlServer
+        FuncoesDiversas.bdSqlServer = pSqlServer
         FuncoesDiversas.gSQL = ""
         pMonta()
         Return FuncoesDiversas.gSQL
@@ -33,11 +33,13 @@ Public Class FuncoesDiversasTest
     End Sub
 
     <Fact>
-    Public Sub ValorLevaPontoDecimalEBooleanoPassaComoEsta()
+    Public Sub ValorLevaPontoDecimalEBooleanoSegueOBanco()
         Assert.Equal("0000000012.5000 )", Monta(Sub() FuncoesDiversas.sqlValor(1, "12,5", " )")))
         Assert.Equal(", Valor = -000000003.2500", Monta(Sub() FuncoesDiversas.sqlValor(2, ", Valor = ", "-3,25")))
         Assert.Equal("00000007.1250", Monta(Sub() FuncoesDiversas.sqlValor4(1, "7,125", "")))
         Assert.Equal(", Inativo = True", Monta(Sub() FuncoesDiversas.sqlBoolean(2, ", Inativo = ", "True")))
+        ' SQL Server takes the boolean as 1 or 0, whichever string holds it.
+        Assert.Equal("1, ", Monta(Sub() FuncoesDiversas.sqlBoolean(1, "True", ", "), True))
     End Sub
 
     <Fact>

@@ -52,14 +52,14 @@ Namespace Global.CadastroDLL
 				cmd = ComandoParametros(PreparaSQL(pQtdRegistro, "WHERE [CPF CNPJ] = ?", "ORDER BY [DATA DE EMISSAO] DESC"), pCpfCnpj)
 				drTabela = cmd.ExecuteReader
 				If drTabela.Read Then
-					bRetorno = True
 					AtribuiValor()
+					bRetorno = True
 				End If
-				drTabela.Close()
 
 			Catch e As Exception
 				MessageBox.Show(Err.Description, "Erro: LocalizarCpfCnpj", MessageBoxButtons.OK, MessageBoxIcon.Error)
 			Finally
+				If drTabela IsNot Nothing Then drTabela.Close()
 				cmd.Dispose()
 			End Try
 

@@ -39,14 +39,14 @@ Namespace Global.CadastroDLL
 				cmd = ComandoParametros(PreparaSQL("WHERE Empresa = ? AND [CPF CNPJ] = ?", "ORDER BY [Data de Emissao] DESC"), pEmpresa, pCpfCnpj)
 				drTabela = cmd.ExecuteReader
 				If drTabela.Read Then
-					bRetorno = True
 					AtribuiValor()
+					bRetorno = True
 				End If
-				drTabela.Close()
 
 			Catch e As Exception
 				MessageBox.Show(Err.Description, "Erro: LocalizarUltimoCpfCnpj", MessageBoxButtons.OK, MessageBoxIcon.Error)
 			Finally
+				If drTabela IsNot Nothing Then drTabela.Close()
 				cmd.Dispose()
 			End Try
 

@@ -39,14 +39,14 @@ Namespace Global.CadastroDLL
 				cmd = ComandoParametros("SELECT TOP 1 Emitente FROM Movimento_Cheque_Devolvido WHERE [CNPJ CPF] = ?", pCpfCnpj)
 				drTabela = cmd.ExecuteReader
 				If drTabela.Read Then
-					bRetorno = True
 					Emitente = drTabela.Item("Emitente")
+					bRetorno = True
 				End If
-				drTabela.Close()
 
 			Catch e As Exception
 				MessageBox.Show(Err.Description, "Erro: LocalizarCpfCnpj", MessageBoxButtons.OK, MessageBoxIcon.Error)
 			Finally
+				If drTabela IsNot Nothing Then drTabela.Close()
 				cmd.Dispose()
 			End Try
 
