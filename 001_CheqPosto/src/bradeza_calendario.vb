@@ -53,14 +53,16 @@ Friend Class bradeza_calendario
 		Dim lData As Date
 		Dim lPrimeiroDia As Date
 		' Only the month and year of lData are read afterwards; the loop below walks day by day
-		' while the month stays the same.
-		lData = CDate(VB6.Format(Today, "dd") & "/" & VB6.Format(VB6.GetItemData(cbo_mes, cbo_mes.SelectedIndex), "00") & "/" & VB6.Format(VB6.GetItemData(cbo_ano, cbo_ano.SelectedIndex), "0000")) 'data
+		' while the month stays the same. Day 1 exists in every month.
+		lData = CDate("01/" & VB6.Format(VB6.GetItemData(cbo_mes, cbo_mes.SelectedIndex), "00") & "/" & VB6.Format(VB6.GetItemData(cbo_ano, cbo_ano.SelectedIndex), "0000")) 'data
 		lPrimeiroDia = CDate("01/" & CStr(Month(lData)) & "/" & CStr(Year(lData))) 'data formatada em 01 do mes em questao
 		'UPGRADE_WARNING: Command property cmd_dia has a new behavior. Click for more: 'ms-help://MS.VSCC.2003/commoner/redir/redirect.htm?keyword="487AAEF7-389B-47DF-9951-4AB4CE36203A"'
 		For lFoo = 1 To 42
 			cmd_dia(lFoo).Text = ""
 			cmd_dia(lFoo).Visible = True
-			' Images are cleared first so markers from the month shown before do not remain.
+			' Images are cleared first so markers from the month shown before do not remain; each
+			' is released, as it is read from disk again.
+			If cmd_dia(lFoo).Image IsNot Nothing Then cmd_dia(lFoo).Image.Dispose()
 			cmd_dia(lFoo).Image = Nothing 'apaga todas as imagens
 			' Cells 1, 8, ... 36 are the first column (Sunday); 7, 14, ... 42 are the last
 			' (Saturday).

@@ -49,6 +49,11 @@ Partial Friend Class cadastroCliente
 
                     Else
                         MsgBox("Não foi possível incluir este registro!", MsgBoxStyle.Information, "Erro de Verificação!")
+                        ' The insert stays open with what was typed, as after a failed validation.
+                        DesativaBotoes()
+                        btnOk.Visible = True
+                        btnCancelar.Visible = True
+                        Exit Sub
                     End If
                 ElseIf lOpcao = 2 Then
                     AtualizaTabela()
@@ -104,8 +109,9 @@ Partial Friend Class cadastroCliente
                     End If
                 End If
                 ' Resetting lOpcao to 0 is what lets Finally reload the saved record. If
-                ' validation fails or an exception is raised first, this line is skipped, so the
-                ' form stays in its insert or edit mode with the typed data still on screen.
+                ' validation or the customer's insert fails, or an exception is raised first, this
+                ' line is skipped, so the form stays in its insert or edit mode with the typed data
+                ' still on screen.
                 lOpcao = 0
             End If
 
@@ -137,6 +143,7 @@ Partial Friend Class cadastroCliente
         Dim Pesquisa As CheqPosto.consulta_pessoa = New CheqPosto.consulta_pessoa
 
         Pesquisa.ShowDialog()
+        Pesquisa.Dispose()
 
         ' Len returns 0 for an empty or Nothing g_string, so either one skips the lookup.
         If Len(g_string) > 0 Then

@@ -28,6 +28,7 @@ Partial Friend Class cadastroCliente
 			If MovimentoCheque.LocalizarUltimoCpfCnpj(g_empresa, pCpfCnpj) Then
 			Else
 				MessageBox.Show("CPF/CNPJ Inexistente:" & pCpfCnpj)
+				Exit Sub
 			End If
 			
 			'------- Pessoa ------

@@ -135,6 +135,7 @@ Friend Class cadastro_banco
 						AtualTela()
 						AtualizaMSFlexGrid()
 					Else
+						AtualizaMSFlexGrid()
 						DesativaBotoes()
 						cmd_novo.Enabled = True
 						cmd_sair.Enabled = True

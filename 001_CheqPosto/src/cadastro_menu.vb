@@ -125,7 +125,7 @@ Friend Class cadastro_menu
 
         Finally
 
-            drTabela.Close()
+            If drTabela IsNot Nothing Then drTabela.Close()
             conn.Close()
             cmd.Dispose()
             conn.Dispose()
@@ -163,7 +163,7 @@ Friend Class cadastro_menu
 
         Finally
 
-            drTabela.Close()
+            If drTabela IsNot Nothing Then drTabela.Close()
             conn.Close()
             cmd.Dispose()
             conn.Dispose()

@@ -293,7 +293,7 @@ Friend Class cadastro_programa
             If lOpcao = 1 Then
                 AtualTabe()
                 If Programa.Incluir Then
-                    lNomeDisco = Val(txt_disco.Text)
+                    lNomeDisco = txt_disco.Text
                 Else
                     ' inclui erro não autorizado
                     MsgBox("Não foi possível incluir este registro!", MsgBoxStyle.Information, "Erro de Verificação!")
@@ -357,6 +357,7 @@ trataErro:
         Dim frm_con As New consulta_programa
 
         frm_con.ShowDialog()
+        frm_con.Dispose()
         ' An empty g_string after the dialog leaves the current record on screen.
         If Len(g_string) > 0 Then
             ' registro selecionado .

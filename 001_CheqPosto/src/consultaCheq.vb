@@ -7,8 +7,8 @@ Public Class consultaCheq
     Inherits System.Windows.Forms.Form
 
     ''' <summary>
-    ''' Code of the last located person; btnDetalhes sends it as is, so it is 0 if no lookup has
-    ''' succeeded yet.
+    ''' Code of the located person; it is 0 while no lookup has succeeded, or when the last one
+    ''' found no one, and btnDetalhes then opens nothing.
     ''' </summary>
     Dim lCodigo As Integer
 
@@ -125,6 +125,9 @@ Public Class consultaCheq
     ''' Any length other than 11 (CPF) or 14 (CNPJ) does nothing here.
     ''' </summary>
     Private Sub ConsultaCpfCnpj(ByVal pCpfCnpj As String)
+        ' Nothing of the person found before stays, on screen or for btnDetalhes.
+        lCodigo = 0
+        LimpaTela()
         'PRIMEIRO LOCALIZA SE É FÍSICA OU JURÍDICA
         'INICIALMENTE VERIFICA O TIPO
         If pCpfCnpj.Length = 11 Then
@@ -247,6 +250,7 @@ Public Class consultaCheq
 
         'Passa para tela de pesquisa
         Consulta_pessoa.ShowDialog()
+        Consulta_pessoa.Dispose()
 
         'O retorno será um integer com o codigo da Pessoa
         If Len(g_string) > 0 Then
@@ -274,6 +278,7 @@ Public Class consultaCheq
     End Sub
 
     Private Sub btnDetalhes_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDetalhes.Click
+        If lCodigo = 0 Then Exit Sub
         Dim cadastroCliente As New cadastroCliente
 
         ' cadastroCliente reads its mode and the person's code from g_string, separated by "|@|".

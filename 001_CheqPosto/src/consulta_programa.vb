@@ -159,8 +159,8 @@ Trata_Erro:
 		
 		g_string = ""
 		' Column 3 is [Nome no Disco] in the SELECT order above. It is returned to the caller
-		' through g_string, ended by "|@|".
-		If dgDados.Item(dgDados.CurrentRowIndex, 3) <> "" Then
+		' through g_string, ended by "|@|"; nothing is returned when the search found no program.
+		If dgDados.BindingContext(dgDados.DataSource, dgDados.DataMember).Count > 0 AndAlso dgDados.Item(dgDados.CurrentRowIndex, 3) <> "" Then
 			g_string = dgDados.Item(dgDados.CurrentRowIndex, 3) & "|@|"
 		End If
 		

@@ -231,6 +231,7 @@ Public Class converteChequeBaixado
         If Pessoa.LocalizarCodigo(pCodigo) Then
             Pessoa.Condicao = "N"
             Pessoa.Aprovado = "N"
+            Pessoa.Prazo = "0"
             Pessoa.LimiteCredito = 0
             If Not Pessoa.Alterar(pCodigo) Then
                 MessageBox.Show("Não possível alterar Pessoa:" & pCodigo, "Erro na Negativação", MessageBoxButtons.OK, MessageBoxIcon.Error)

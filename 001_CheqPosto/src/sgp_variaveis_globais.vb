@@ -343,11 +343,13 @@ Module sgp_variaveis_globais
             If xDelimitador = 1 Then
                 ' The format gives 10 integer digits, so position 11 is the decimal separator of
                 ' the current culture; Mid overwrites it with "." so the SQL never gets a comma.
-                ' Example: 1234,5 -> "0000001234,50" -> "0000001234.50".
-                xString1 = VB6.Format(CDec(xString1), "0000000000.00")
+                ' Example: 1234,5 -> "0000001234,50" -> "0000001234.50". The negative section has
+                ' one integer digit fewer, so the "-" keeps the separator at 11: -3,25 ->
+                ' "-000000003.25".
+                xString1 = VB6.Format(CDec(xString1), "0000000000.00;-000000000.00")
                 Mid(xString1, 11, 1) = "."
             ElseIf xDelimitador = 2 Then
-                xString2 = VB6.Format(CDec(xString2), "0000000000.00")
+                xString2 = VB6.Format(CDec(xString2), "0000000000.00;-000000000.00")
                 Mid(xString2, 11, 1) = "."
             End If
             gSQL = gSQL & xString1 & xString2
@@ -778,6 +780,8 @@ Module sgp_variaveis_globais
         If pValor <> "" Then
             If Mid(pValor, 1, 1) = "-" Then
                 wOposto = True
+                ' The sign is put back at the end, so it is not taken for the decimal point.
+                pValor = Mid(pValor, 2)
             End If
             ' Scans right to left. The rightmost non-digit becomes the decimal point and earlier
             ' ones are removed. Prefixing " " keeps the length so positions left of i do not move.
@@ -1259,6 +1263,8 @@ ERRO:
                 extenso = extenso & centenas(Mid(valor_c, 5, 1))
                 If Mid(valor_c, 6, 2) > 0 Then
                     extenso = extenso & "e "
+                Else
+                    extenso = extenso & "Mil "
                 End If
             End If
         End If

@@ -112,6 +112,7 @@ Partial Friend Class cadastro_situacao_cheque_devolvido
 						AtualTela()
 						AtualizaMSFlexGrid()
 					Else
+						AtualizaMSFlexGrid()
 						DesativaBotoes()
 						cmd_novo.Enabled = True
 						cmd_sair.Enabled = True
@@ -132,8 +133,8 @@ Partial Friend Class cadastro_situacao_cheque_devolvido
 	End Sub
 	
 	Private Sub cmd_ok_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmd_ok.Click
-		' An error skips the rest of the steps, so lOpcao keeps its value and the screen stays in
-		' its current mode.
+		' An error skips the rest of the steps. The buttons are back in browse mode by then, so
+		' lOpcao returns to 0 with them.
 		On Error GoTo TrataErro
 		If ValidaCampos = True Then
 			' Buttons are restored before saving, so the screen leaves edit mode whether the save
@@ -166,6 +167,7 @@ Partial Friend Class cadastro_situacao_cheque_devolvido
 		End If
 		Exit Sub
 TrataErro: 
+		lOpcao = 0
 		MsgBox(ErrorToString)
 	End Sub
 	

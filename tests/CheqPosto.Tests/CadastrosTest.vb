@@ -125,6 +125,17 @@ Public Class CadastrosTest
                  xTela.cmd_pesquisa.PerformClick()
                  Assert.Equal("cadastro_banco", xTela.txt_disco.Text)
                  Assert.Equal("CA", xTela.cbo_tipo.Text)
+
+                 ' A search that finds nothing gives nothing back.
+                 Telas.AoAbrir("consulta_programa",
+                     Sub(c)
+                         Dim xConsulta As consulta_programa = c
+                         xConsulta.txt_condicao.Text = "XYZ"
+                         xConsulta.cmd_ok.PerformClick()
+                         Telas.Tecla(xConsulta.dgDados, ChrW(13))
+                     End Sub)
+                 xTela.cmd_pesquisa.PerformClick()
+                 Assert.Equal("cadastro_banco", xTela.txt_disco.Text)
              End Sub)
         Assert.Equal(2, Ambiente.Executa("SELECT Codigo FROM Programa WHERE [Nome no Disco] = 'cadastro_banco'"))
         Assert.Equal({"Aproveitamento de dados."}, Telas.Caixas)
@@ -164,6 +175,23 @@ Public Class CadastrosTest
              End Sub)
         Assert.Equal(0L, Ambiente.Executa("SELECT COUNT(1) FROM Menu"))
         Assert.Equal({"Inclusão de Registro!", "Inclusão de Registro!"}, Telas.Caixas)
+    End Sub
+
+    ''' <summary>
+    ''' Without its database the menu screen shows the error of each tree and opens.
+    ''' </summary>
+    <Fact>
+    Public Sub MenuSemOBancoMostraOErroEAbre()
+        Ambiente.Executa("INSERT INTO Usuario VALUES (1, 'OPERADOR', '1899-12-30 08:00:00', '1899-12-30 18:00:00', 'A', '', 1)")
+        sgp_variaveis_globais.g_usuario = 1
+        Dim xConexao As String = sgp_variaveis_globais.gConnectionString
+        sgp_variaveis_globais.gConnectionString = xConexao.Replace(Ambiente.Banco, Ambiente.Pasta & "Inexistente.db")
+        Try
+            Abre(Function() New cadastro_menu, Sub(xTela) Assert.Equal(5, xTela.TreeViewMenu.Nodes.Count))
+        Finally
+            sgp_variaveis_globais.gConnectionString = xConexao
+        End Try
+        Assert.Equal(Enumerable.Repeat("Erro: PreencheTreeViewMenu2", 10), Telas.Caixas)
     End Sub
 
     <Fact>

@@ -61,9 +61,10 @@ Public Module Telas
     ''' <summary>
     ''' When a window of type pTipo opens (call it on the UI thread, before what opens it), pAcao
     ''' runs on it once. Each call has a timer of its own, so a dialog opened inside another one's
-    ''' action is reached too. A failure in pAcao closes the window and fails NaTela.
+    ''' action is reached too. A failure in pAcao closes the window and fails NaTela. Disposing
+    ''' the timer returned stops the wait for a window that should not open.
     ''' </summary>
-    Public Sub AoAbrir(ByVal pTipo As String, ByVal pAcao As Action(Of Form))
+    Public Function AoAbrir(ByVal pTipo As String, ByVal pAcao As Action(Of Form)) As IDisposable
         Dim xRelogio As New System.Windows.Forms.Timer With {.Interval = 50}
         AddHandler xRelogio.Tick,
             Sub()
@@ -81,7 +82,8 @@ Public Module Telas
                 Next
             End Sub
         xRelogio.Start()
-    End Sub
+        Return xRelogio
+    End Function
 
     ''' <summary>
     ''' A key typed on pControle, as the control hands it to its KeyPress handlers.

@@ -73,11 +73,24 @@ Public Class TelasTest
                                  xTela.btnConsultaCpfCnpj.PerformClick()
                                  Assert.Equal("0,00", xTela.lblCreditoRestante.Text)
                                  Assert.StartsWith("Este cliente tem 1 cheque(s) devolvido(s)", xTela.lblMensagem.Text)
+
+                                 ' A CPF of no customer leaves no one to show in full.
+                                 xTela.txtCpfCnpj.Text = "390.533.447-05"
+                                 xTela.btnConsultaCpfCnpj.PerformClick()
+                                 Dim xMostrado As String = Nothing
+                                 Using Telas.AoAbrir("cadastroCliente",
+                                     Sub(c)
+                                         xMostrado = CType(c, cadastroCliente).txtNome.Text
+                                         c.Close()
+                                     End Sub)
+                                     xTela.btnDetalhes.PerformClick()
+                                 End Using
+                                 Assert.Null(xMostrado)
                                  xTela.Close()
                              End Sub)
                          Telas.Principal.Button4.PerformClick()
                      End Sub)
-        Assert.Equal({"Atenção!"}, Telas.Caixas)
+        Assert.Equal({"Atenção!", "Cliente não Cadastrado!"}, Telas.Caixas)
     End Sub
 
     <Fact>
@@ -178,6 +191,28 @@ Public Class TelasTest
         Assert.Equal("6240041234 1", Ambiente.Executa("SELECT group_concat(Telefone || ' ' || Tipo, '|') FROM Telefone WHERE Codigo = 100003"))
         Assert.Equal("ANA LIMA 6232221111 MAE", Ambiente.Executa("SELECT group_concat(Nome || ' ' || Telefone || ' ' || [Grau de Relacionamento], '|') FROM Referencia WHERE Codigo = 100003"))
         Assert.Equal("6230001000 2", Ambiente.Executa("SELECT Telefone || ' ' || Tipo FROM Telefone WHERE Codigo = 100001"))
+    End Sub
+
+    ''' <summary>
+    ''' A customer whose code another station took first stays on screen to be saved again.
+    ''' </summary>
+    <Fact>
+    Public Sub ClienteNaoIncluidoFicaNaInclusao()
+        Telas.NaTela(Sub()
+                         Telas.AoAbrir("cadastroCliente",
+                             Sub(f)
+                                 Dim xTela As cadastroCliente = f
+                                 xTela.BtnNovo.PerformClick()
+                                 Dados(xTela, "MARIA SOUZA", "111.444.777-35")
+                                 Ambiente.Executa("INSERT INTO Pessoa (Codigo, Nome) VALUES (" & xTela.txtCodigo.Text & ", 'JOSE LIMA')")
+                                 xTela.btnOk.PerformClick()
+                                 Assert.Equal("MARIA SOUZA", xTela.txtNome.Text)
+                                 Assert.True(xTela.btnOk.Visible)
+                                 xTela.Close()
+                             End Sub)
+                         Telas.Principal.Button2.PerformClick()
+                     End Sub)
+        Assert.Equal({"Erro: Incluir", "Erro de Verificação!"}, Telas.Caixas)
     End Sub
 
     Private Sub Dados(ByVal pTela As cadastroCliente, ByVal pNome As String, ByVal pCPF As String)
