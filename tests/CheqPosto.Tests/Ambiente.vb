@@ -42,12 +42,12 @@ Public Module Ambiente
     Public Sub Prepara()
         Directory.CreateDirectory(Pasta)
         For Each xIcone As String In {"dia_vermelho", "dia_azul", "dia_inicial", "dia_final"}
-            File.Copy(Path.Combine(Raiz, "001_CheqPosto/dados/icones/dia.bmp"), Pasta & "\vb5\sgp\icons\" & xIcone & ".bmp", True)
+            File.Copy(Path.Combine(Raiz, "CheqPosto/dados/icones/dia.bmp"), Pasta & "\vb5\sgp\icons\" & xIcone & ".bmp", True)
         Next
-        File.WriteAllText(Ini, File.ReadAllText(Path.Combine(Raiz, "001_CheqPosto/dados/CheqPosto.ini")) _
+        File.WriteAllText(Ini, File.ReadAllText(Path.Combine(Raiz, "CheqPosto/dados/CheqPosto.ini")) _
                           .Replace("Nome do Banco de Dados=CheqPosto.db", "Nome do Banco de Dados=" & Path.GetFileName(Banco)))
         If File.Exists(Banco) Then File.Delete(Banco)
-        Executa(File.ReadAllText(Path.Combine(Raiz, "001_CheqPosto/dados/CheqPosto.sql")))
+        Executa(File.ReadAllText(Path.Combine(Raiz, "CheqPosto/dados/CheqPosto.sql")))
     End Sub
 
     ''' <summary>
