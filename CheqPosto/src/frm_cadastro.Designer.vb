@@ -17,53 +17,53 @@ Partial Friend Class frm_cadastro
     'NOTE: The following procedure is required by the Windows Form Designer
     'It can be modified using the Windows Form Designer.
     'Do not modify it using the code editor.
-    Friend WithEvents Button1 As System.Windows.Forms.Button
-    Friend WithEvents Button2 As System.Windows.Forms.Button
-    Friend WithEvents Button3 As System.Windows.Forms.Button
-    Friend WithEvents Button4 As System.Windows.Forms.Button
+    Friend WithEvents btnEstadoCivil As System.Windows.Forms.Button
+    Friend WithEvents btnCliente As System.Windows.Forms.Button
+    Friend WithEvents btnTipoTelefone As System.Windows.Forms.Button
+    Friend WithEvents btnConsultaCheq As System.Windows.Forms.Button
     Friend WithEvents btnConverteCheque As System.Windows.Forms.Button
     Private Sub InitializeComponent()
         Me.components = New System.ComponentModel.Container()
         Dim resources As System.Resources.ResourceManager = New System.Resources.ResourceManager(GetType(frm_cadastro))
         Me.ToolTip1 = New System.Windows.Forms.ToolTip(components)
-        Me.Button1 = New System.Windows.Forms.Button
-        Me.Button2 = New System.Windows.Forms.Button
-        Me.Button3 = New System.Windows.Forms.Button
-        Me.Button4 = New System.Windows.Forms.Button
+        Me.btnEstadoCivil = New System.Windows.Forms.Button
+        Me.btnCliente = New System.Windows.Forms.Button
+        Me.btnTipoTelefone = New System.Windows.Forms.Button
+        Me.btnConsultaCheq = New System.Windows.Forms.Button
         Me.btnConverteCheque = New System.Windows.Forms.Button
         Me.SuspendLayout()
         '
-        'Button1
+        'btnEstadoCivil
         '
-        Me.Button1.Location = New System.Drawing.Point(120, 136)
-        Me.Button1.Name = "Button1"
-        Me.Button1.Size = New System.Drawing.Size(96, 24)
-        Me.Button1.TabIndex = 0
-        Me.Button1.Text = "Estado Civil"
+        Me.btnEstadoCivil.Location = New System.Drawing.Point(120, 136)
+        Me.btnEstadoCivil.Name = "btnEstadoCivil"
+        Me.btnEstadoCivil.Size = New System.Drawing.Size(96, 24)
+        Me.btnEstadoCivil.TabIndex = 0
+        Me.btnEstadoCivil.Text = "Estado Civil"
         '
-        'Button2
+        'btnCliente
         '
-        Me.Button2.Location = New System.Drawing.Point(248, 136)
-        Me.Button2.Name = "Button2"
-        Me.Button2.Size = New System.Drawing.Size(96, 24)
-        Me.Button2.TabIndex = 1
-        Me.Button2.Text = "Cliente"
+        Me.btnCliente.Location = New System.Drawing.Point(248, 136)
+        Me.btnCliente.Name = "btnCliente"
+        Me.btnCliente.Size = New System.Drawing.Size(96, 24)
+        Me.btnCliente.TabIndex = 1
+        Me.btnCliente.Text = "Cliente"
         '
-        'Button3
+        'btnTipoTelefone
         '
-        Me.Button3.Location = New System.Drawing.Point(120, 168)
-        Me.Button3.Name = "Button3"
-        Me.Button3.Size = New System.Drawing.Size(96, 24)
-        Me.Button3.TabIndex = 2
-        Me.Button3.Text = "Tipo Telefone"
+        Me.btnTipoTelefone.Location = New System.Drawing.Point(120, 168)
+        Me.btnTipoTelefone.Name = "btnTipoTelefone"
+        Me.btnTipoTelefone.Size = New System.Drawing.Size(96, 24)
+        Me.btnTipoTelefone.TabIndex = 2
+        Me.btnTipoTelefone.Text = "Tipo Telefone"
         '
-        'Button4
+        'btnConsultaCheq
         '
-        Me.Button4.Location = New System.Drawing.Point(248, 168)
-        Me.Button4.Name = "Button4"
-        Me.Button4.Size = New System.Drawing.Size(96, 24)
-        Me.Button4.TabIndex = 3
-        Me.Button4.Text = "Consulta Cheq"
+        Me.btnConsultaCheq.Location = New System.Drawing.Point(248, 168)
+        Me.btnConsultaCheq.Name = "btnConsultaCheq"
+        Me.btnConsultaCheq.Size = New System.Drawing.Size(96, 24)
+        Me.btnConsultaCheq.TabIndex = 3
+        Me.btnConsultaCheq.Text = "Consulta Cheq"
         '
         'btnConverteCheque
         '
@@ -79,10 +79,10 @@ Partial Friend Class frm_cadastro
         Me.AutoScaleBaseSize = New System.Drawing.Size(5, 13)
         Me.ClientSize = New System.Drawing.Size(520, 285)
         Me.Controls.Add(Me.btnConverteCheque)
-        Me.Controls.Add(Me.Button4)
-        Me.Controls.Add(Me.Button3)
-        Me.Controls.Add(Me.Button2)
-        Me.Controls.Add(Me.Button1)
+        Me.Controls.Add(Me.btnConsultaCheq)
+        Me.Controls.Add(Me.btnTipoTelefone)
+        Me.Controls.Add(Me.btnCliente)
+        Me.Controls.Add(Me.btnEstadoCivil)
         Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)
         Me.Location = New System.Drawing.Point(4, 23)
         Me.MinimizeBox = False

@@ -248,24 +248,24 @@ Partial Friend Class frm_cadastro
         Call Finaliza()
     End Sub
 
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+    Private Sub btnEstadoCivil_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnEstadoCivil.Click
         Dim fEstCiv As New CadastroEstadoCivil()
         fEstCiv.ShowDialog()
     End Sub
 
-    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
+    Private Sub btnCliente_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCliente.Click
         Dim fCli As New cadastroCliente
         fCli.ShowDialog()
     End Sub
 
-    Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
+    Private Sub btnTipoTelefone_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnTipoTelefone.Click
         Dim fTipoTel As New CadastroTipoTelefone
         fTipoTel.ShowDialog()
     End Sub
 
-    Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
-        Dim fConsta As New consultaCheq
-        fConsta.ShowDialog()
+    Private Sub btnConsultaCheq_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnConsultaCheq.Click
+        Dim fConsulta As New consultaCheq
+        fConsulta.ShowDialog()
     End Sub
 
     Private Sub btnConverteCheque_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnConverteCheque.Click
