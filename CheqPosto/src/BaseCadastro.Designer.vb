@@ -6,7 +6,7 @@ Partial Class BaseCadastro
 		MyBase.New()
 		'This call is required by the Windows Form Designer.
 		InitializeComponent()
-		AddHandler MyBase.KeyDown, AddressOf cadastro_aliquota_KeyDown
+		AddHandler MyBase.KeyDown, AddressOf BaseCadastro_KeyDown
 	End Sub
 	'Form overrides dispose to clean up the component list.
 	Protected Overloads Overrides Sub Dispose(ByVal Disposing As Boolean)

@@ -38,11 +38,11 @@ Public Class BaseCadastro
         End If
     End Sub
 
-    Private Sub cadastro_aliquota_Deactivate(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Deactivate
+    Private Sub BaseCadastro_Deactivate(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Deactivate
         lFlagCadastro = 1
     End Sub
 
-    Private Sub cadastro_aliquota_Closed(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Closed
+    Private Sub BaseCadastro_Closed(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Closed
         Finaliza()
     End Sub
 
@@ -395,7 +395,7 @@ Public Class BaseCadastro
         End If
     End Sub
 
-    Private Sub cadastro_aliquota_KeyDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyEventArgs)
+    Private Sub BaseCadastro_KeyDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyEventArgs)
         TeclaEscape(eventArgs, lOpcao <> 0, AddressOf btnCancelar_Click, AddressOf btnsair_Click)
     End Sub
 

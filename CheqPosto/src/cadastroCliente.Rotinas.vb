@@ -71,12 +71,12 @@ Partial Friend Class cadastroCliente
 
 	End Sub
 
-    Private Sub cadastro_funcionario_Deactivate(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Me.Deactivate
+    Private Sub cadastroCliente_Deactivate(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Me.Deactivate
         ' This flag is checked and reset in cadastroCliente_Load.
         lFlagCadastro = 1 'Para que não dê o refresh do Form
     End Sub
 
-	Private Sub cadastro_funcionario_Closed(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Me.Closed
+	Private Sub cadastroCliente_Closed(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Me.Closed
 		Finaliza()
 	End Sub
 	Private Sub AtivaBotoes()
