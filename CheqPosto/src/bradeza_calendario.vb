@@ -49,7 +49,7 @@ Friend Class bradeza_calendario
 		Next 
 	End Sub
 	Private Sub MontaCalendario()
-		Dim lFoo As Short
+		Dim lCelula As Short
 		Dim lData As Date
 		Dim lPrimeiroDia As Date
 		' Only the month and year of lData are read afterwards; the loop below walks day by day
@@ -57,51 +57,51 @@ Friend Class bradeza_calendario
 		lData = CDate("01/" & VB6.Format(VB6.GetItemData(cbo_mes, cbo_mes.SelectedIndex), "00") & "/" & VB6.Format(VB6.GetItemData(cbo_ano, cbo_ano.SelectedIndex), "0000")) 'data
 		lPrimeiroDia = CDate("01/" & CStr(Month(lData)) & "/" & CStr(Year(lData))) 'data formatada em 01 do mes em questao
 		'UPGRADE_WARNING: Command property cmd_dia has a new behavior. Click for more: 'ms-help://MS.VSCC.2003/commoner/redir/redirect.htm?keyword="487AAEF7-389B-47DF-9951-4AB4CE36203A"'
-		For lFoo = 1 To 42
-			cmd_dia(lFoo).Text = ""
-			cmd_dia(lFoo).Visible = True
+		For lCelula = 1 To 42
+			cmd_dia(lCelula).Text = ""
+			cmd_dia(lCelula).Visible = True
 			' Images are cleared first so markers from the month shown before do not remain; each
 			' is released, as it is read from disk again.
-			If cmd_dia(lFoo).Image IsNot Nothing Then cmd_dia(lFoo).Image.Dispose()
-			cmd_dia(lFoo).Image = Nothing 'apaga todas as imagens
+			If cmd_dia(lCelula).Image IsNot Nothing Then cmd_dia(lCelula).Image.Dispose()
+			cmd_dia(lCelula).Image = Nothing 'apaga todas as imagens
 			' Cells 1, 8, ... 36 are the first column (Sunday); 7, 14, ... 42 are the last
 			' (Saturday).
-			If lFoo = 1 Or lFoo = 8 Or lFoo = 15 Or lFoo = 22 Or lFoo = 29 Or lFoo = 36 Then
-				cmd_dia(lFoo).Image = System.Drawing.Image.FromFile("\vb5\sgp\icons\dia_vermelho.bmp")
+			If lCelula = 1 Or lCelula = 8 Or lCelula = 15 Or lCelula = 22 Or lCelula = 29 Or lCelula = 36 Then
+				cmd_dia(lCelula).Image = System.Drawing.Image.FromFile("\vb5\sgp\icons\dia_vermelho.bmp")
 			End If
-			If lFoo = 7 Or lFoo = 14 Or lFoo = 21 Or lFoo = 28 Or lFoo = 35 Or lFoo = 42 Then
-				cmd_dia(lFoo).Image = System.Drawing.Image.FromFile("\vb5\sgp\icons\dia_azul.bmp")
+			If lCelula = 7 Or lCelula = 14 Or lCelula = 21 Or lCelula = 28 Or lCelula = 35 Or lCelula = 42 Then
+				cmd_dia(lCelula).Image = System.Drawing.Image.FromFile("\vb5\sgp\icons\dia_azul.bmp")
 			End If
-		Next lFoo
+		Next lCelula
 		
 		' Format "w" gives the weekday with Sunday as 1, so subtracting 1 gives the blank cells
 		' before day 1. Example: a month starting on Wednesday gives 4 - 1 = 3, so day 1 lands in
 		' cell 4.
-		lFoo = CShort(CDbl(VB6.Format(lPrimeiroDia, "w")) - 1)
-        'lFoo é a quantidade de cel em vazio que tenho pela frente. tb seria equivalente a: WeekDay(MFCPrimeiroDia) - 1
+		lCelula = CShort(CDbl(VB6.Format(lPrimeiroDia, "w")) - 1)
+        'lCelula é a quantidade de cel em vazio que tenho pela frente. tb seria equivalente a: WeekDay(MFCPrimeiroDia) - 1
 		Do While Month(lPrimeiroDia) = Month(lData)
-			lFoo = lFoo + 1
-			cmd_dia(lFoo).Text = CStr(DateAndTime.Day(lPrimeiroDia))
-			cmd_dia(lFoo).Enabled = True
+			lCelula = lCelula + 1
+			cmd_dia(lCelula).Text = CStr(DateAndTime.Day(lPrimeiroDia))
+			cmd_dia(lCelula).Enabled = True
 			' Adds one day through the OLE Automation date value.
 			lPrimeiroDia = System.DateTime.FromOADate(lPrimeiroDia.ToOADate() + 1)
 		Loop 
-		For lFoo = 1 To 42
-			If cmd_dia(lFoo).Text = "" Then
-				cmd_dia(lFoo).Visible = False
+		For lCelula = 1 To 42
+			If cmd_dia(lCelula).Text = "" Then
+				cmd_dia(lCelula).Visible = False
 			End If
 			'marca as datas inicial e final
 			If Val(VB6.Format(cmd_data_inicial.Text, "mm")) = VB6.GetItemData(cbo_mes, cbo_mes.SelectedIndex) And Val(VB6.Format(cmd_data_inicial.Text, "yyyy")) = VB6.GetItemData(cbo_ano, cbo_ano.SelectedIndex) Then
-				If Val(cmd_dia(lFoo).Text) = Val(VB6.Format(cmd_data_inicial.Text, "dd")) Then 'se estou no mesmo mes/ano da data inicial
-                    cmd_dia(lFoo).Image = System.Drawing.Image.FromFile("\vb5\sgp\icons\dia_inicial.bmp")
+				If Val(cmd_dia(lCelula).Text) = Val(VB6.Format(cmd_data_inicial.Text, "dd")) Then 'se estou no mesmo mes/ano da data inicial
+                    cmd_dia(lCelula).Image = System.Drawing.Image.FromFile("\vb5\sgp\icons\dia_inicial.bmp")
 				End If
 			End If
             If Val(VB6.Format(cmd_data_final.Text, "mm")) = VB6.GetItemData(cbo_mes, cbo_mes.SelectedIndex) And Val(VB6.Format(cmd_data_final.Text, "yyyy")) = VB6.GetItemData(cbo_ano, cbo_ano.SelectedIndex) Then
-				If Val(cmd_dia(lFoo).Text) = Val(VB6.Format(cmd_data_final.Text, "dd")) Then 'se estou no mesmo mes/ano da data final
-                    cmd_dia(lFoo).Image = System.Drawing.Image.FromFile("\vb5\sgp\icons\dia_final.bmp")
+				If Val(cmd_dia(lCelula).Text) = Val(VB6.Format(cmd_data_final.Text, "dd")) Then 'se estou no mesmo mes/ano da data final
+                    cmd_dia(lCelula).Image = System.Drawing.Image.FromFile("\vb5\sgp\icons\dia_final.bmp")
 				End If
 			End If
-        Next lFoo
+        Next lCelula
     End Sub
 	''' <summary>
 	''' Any value other than "i" or "f" leaves l_tipo_data unchanged and sets empty tooltips.
@@ -124,28 +124,28 @@ Friend Class bradeza_calendario
 	End Sub
 	Private Sub PreencheCboAno()
         'preenche o combo box com a lista de anos possiveis. 1900 ate 2030
-		Dim lFoo As Short
+		Dim lAno As Short
 		
 		cbo_ano.Items.Clear()
 		
-		For lFoo = 1900 To 2030
-            cbo_ano.Items.Add(New VB6.ListBoxItem(CStr(lFoo), lFoo))
-		Next lFoo
+		For lAno = 1900 To 2030
+            cbo_ano.Items.Add(New VB6.ListBoxItem(CStr(lAno), lAno))
+		Next lAno
 		
 	End Sub
 	Private Sub PreencheCboMes()
         'preenche o combo box com a lista de meses possiveis. jan a dez
-		Dim lFoo As Short
+		Dim lMes As Short
 		Dim lData As Date
 		
 		cbo_mes.Items.Clear()
 		lData = CDate("01/01/2000")
 		
-		For lFoo = 1 To 12
+		For lMes = 1 To 12
 			' Keeps "01/" and "/2000" from CStr, so this expects CStr to give dd/mm/yyyy. Only the
 			' month name is shown; the item data holds the month number.
-			lData = CDate(Mid(CStr(lData), 1, 3) & VB6.Format(lFoo, "00") & Mid(CStr(lData), 6, 5))
-			cbo_mes.Items.Add(New VB6.ListBoxItem(VB6.Format(lData, "mmmm"), lFoo))
+			lData = CDate(Mid(CStr(lData), 1, 3) & VB6.Format(lMes, "00") & Mid(CStr(lData), 6, 5))
+			cbo_mes.Items.Add(New VB6.ListBoxItem(VB6.Format(lData, "mmmm"), lMes))
 		Next 
 	End Sub
 	Private Sub TransportaData()
