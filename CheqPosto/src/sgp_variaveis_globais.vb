@@ -1163,36 +1163,34 @@ ERRO:
 
     Public Function ChamaDrive() As String
 
-        Dim rCampo As String
-        Dim rSubTot As String
+        Dim rSecao As String
+        Dim rChave As String
         Dim rArqIni As String
 
         Try
-            rCampo = "LOCAL"
-            rSubTot = "Drive"
+            rSecao = "LOCAL"
+            rChave = "Drive"
             rArqIni = "c:\CheqPosto.ini"
 
-            gDrive = ReadINI(rCampo, rSubTot, rArqIni)
+            gDrive = ReadINI(rSecao, rChave, rArqIni)
 
-            ' The variable names swap roles here, but the argument order is still section, key,
-            ' file.
-            rArqIni = "LOCAL"
-            rSubTot = "IP do BD"
-            rCampo = "c:\CheqPosto.ini"
+            rSecao = "LOCAL"
+            rChave = "IP do BD"
+            rArqIni = "c:\CheqPosto.ini"
 
-            gIP = ReadINI(rArqIni, rSubTot, rCampo)
+            gIP = ReadINI(rSecao, rChave, rArqIni)
 
-            rArqIni = "LOCAL"
-            rSubTot = "Diretorio BD"
-            rCampo = "c:\CheqPosto.ini"
+            rSecao = "LOCAL"
+            rChave = "Diretorio BD"
+            rArqIni = "c:\CheqPosto.ini"
 
-            gDiretorioData = ReadINI(rArqIni, rSubTot, rCampo)
+            gDiretorioData = ReadINI(rSecao, rChave, rArqIni)
 
-            rArqIni = "LOCAL"
-            rSubTot = "Nome do Banco de Dados"
-            rCampo = "c:\CheqPosto.ini"
+            rSecao = "LOCAL"
+            rChave = "Nome do Banco de Dados"
+            rArqIni = "c:\CheqPosto.ini"
 
-            gNomeBancoDados = ReadINI(rArqIni, rSubTot, rCampo)
+            gNomeBancoDados = ReadINI(rSecao, rChave, rArqIni)
 
             ' Setting the current drive and directory decides where relative names resolve: the
             ' BioCriaImprime print files and the CriaLogCupom log.
@@ -1206,7 +1204,7 @@ ERRO:
 
     Public Function FazExtenso(ByVal valor_x As Decimal) As String
 
-        Dim unidade(9), dezena(9), centena(9), centenas(9) As String
+        Dim unidade(9), dezAteDezenove(9), dezena(9), centena(9) As String
         Dim extenso As String
         Dim valor_c As String
 
@@ -1220,35 +1218,35 @@ ERRO:
         unidade(7) = "Sete "
         unidade(8) = "Oito "
         unidade(9) = "Nove "
-        ' dezena is indexed by the units digit of 10-19, centena by the tens digit 2-9, and
-        ' centenas by the hundreds digit.
-        dezena(0) = "Dez "
-        dezena(1) = "Onze "
-        dezena(2) = "Doze "
-        dezena(3) = "Treze "
-        dezena(4) = "Quatrorze "
-        dezena(5) = "Quinze "
-        dezena(6) = "Dezesseis "
-        dezena(7) = "Dezesete "
-        dezena(8) = "Dezoito "
-        dezena(9) = "Dezenove "
-        centena(2) = "Vinte "
-        centena(3) = "Trinta "
-        centena(4) = "Quarenta "
-        centena(5) = "Cinquenta "
-        centena(6) = "Sessenta "
-        centena(7) = "Setenta "
-        centena(8) = "Oitenta "
-        centena(9) = "Noventa "
-        centenas(1) = "Cento "
-        centenas(2) = "Duzentos "
-        centenas(3) = "Trezentos "
-        centenas(4) = "Quatrocentos "
-        centenas(5) = "Quinhentos "
-        centenas(6) = "Seiscentos "
-        centenas(7) = "Setecentos "
-        centenas(8) = "Oitocentos "
-        centenas(9) = "Novecentos "
+        ' dezAteDezenove is indexed by the units digit of 10-19, dezena by the tens digit 2-9 and
+        ' centena by the hundreds digit.
+        dezAteDezenove(0) = "Dez "
+        dezAteDezenove(1) = "Onze "
+        dezAteDezenove(2) = "Doze "
+        dezAteDezenove(3) = "Treze "
+        dezAteDezenove(4) = "Quatrorze "
+        dezAteDezenove(5) = "Quinze "
+        dezAteDezenove(6) = "Dezesseis "
+        dezAteDezenove(7) = "Dezesete "
+        dezAteDezenove(8) = "Dezoito "
+        dezAteDezenove(9) = "Dezenove "
+        dezena(2) = "Vinte "
+        dezena(3) = "Trinta "
+        dezena(4) = "Quarenta "
+        dezena(5) = "Cinquenta "
+        dezena(6) = "Sessenta "
+        dezena(7) = "Setenta "
+        dezena(8) = "Oitenta "
+        dezena(9) = "Noventa "
+        centena(1) = "Cento "
+        centena(2) = "Duzentos "
+        centena(3) = "Trezentos "
+        centena(4) = "Quatrocentos "
+        centena(5) = "Quinhentos "
+        centena(6) = "Seiscentos "
+        centena(7) = "Setecentos "
+        centena(8) = "Oitocentos "
+        centena(9) = "Novecentos "
 
         valor_c = ""
         ' valor_c holds integer digits 1-10, the separator at 11 and cents at 12-13. Only digits
@@ -1260,7 +1258,7 @@ ERRO:
             If Mid(valor_c, 5, 3) = 100 Then
                 extenso = extenso & "Cem Mil "
             Else
-                extenso = extenso & centenas(Mid(valor_c, 5, 1))
+                extenso = extenso & centena(Mid(valor_c, 5, 1))
                 If Mid(valor_c, 6, 2) > 0 Then
                     extenso = extenso & "e "
                 Else
@@ -1269,10 +1267,10 @@ ERRO:
             End If
         End If
         If Mid(valor_c, 6, 1) = 1 Then
-            extenso = extenso & dezena(Mid(valor_c, 7, 1)) & "Mil "
+            extenso = extenso & dezAteDezenove(Mid(valor_c, 7, 1)) & "Mil "
         End If
         If Mid(valor_c, 6, 1) > 1 Then
-            extenso = extenso & centena(Mid(valor_c, 6, 1))
+            extenso = extenso & dezena(Mid(valor_c, 6, 1))
             If Mid(valor_c, 7, 1) > 0 Then
                 extenso = extenso & "e "
             Else
@@ -1289,18 +1287,18 @@ ERRO:
             If Mid(valor_c, 8, 3) = 100 Then
                 extenso = extenso & "Cem "
             Else
-                extenso = extenso & centenas(Mid(valor_c, 8, 1))
+                extenso = extenso & centena(Mid(valor_c, 8, 1))
                 If Mid(valor_c, 9, 2) > 0 Then
                     extenso = extenso & "e "
                 End If
             End If
         End If
         If Mid(valor_c, 9, 1) = 1 Then
-            extenso = extenso & dezena(Mid(valor_c, 10, 1))
+            extenso = extenso & dezAteDezenove(Mid(valor_c, 10, 1))
         End If
 
         If Mid(valor_c, 9, 1) > 1 Then
-            extenso = extenso & centena(Mid(valor_c, 9, 1))
+            extenso = extenso & dezena(Mid(valor_c, 9, 1))
             If Mid(valor_c, 10, 1) > 0 Then
                 extenso = extenso & "e "
             End If
@@ -1318,10 +1316,10 @@ ERRO:
             extenso = extenso & "e "
         End If
         If Mid(valor_c, 12, 1) = 1 Then
-            extenso = extenso & dezena(Mid(valor_c, 13, 1))
+            extenso = extenso & dezAteDezenove(Mid(valor_c, 13, 1))
         End If
         If Mid(valor_c, 12, 1) > 1 Then
-            extenso = extenso & centena(Mid(valor_c, 12, 1))
+            extenso = extenso & dezena(Mid(valor_c, 12, 1))
             If Mid(valor_c, 13, 1) > 0 Then
                 extenso = extenso & "e "
             End If
@@ -1451,7 +1449,7 @@ ERRO:
         MsgBox("Erro ao criar LOG ECF: " & xTipoLog, vbCritical, "Erro: CriaLogCupom")
     End Sub
 
-    Public Sub DisabelCtrlAltDel(ByRef bdisabled As Boolean)
+    Public Sub DisableCtrlAltDel(ByRef bdisabled As Boolean)
 
         Dim X As Integer
         X = SystemParametersInfo(97, CInt(bdisabled), CStr(1), 0)
