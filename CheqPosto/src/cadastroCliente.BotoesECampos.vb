@@ -254,7 +254,7 @@ Partial Friend Class cadastroCliente
     ''' always sends focus to txtCondicao.
     ''' </summary>
     Private Sub cboTipoCliente_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboTipoCliente.Leave
-        PosicionaGrupBoxPessoa(cboTipoCliente.SelectedValue)
+        PosicionaGroupBoxPessoa(cboTipoCliente.SelectedValue)
         txtCondicao.Focus()
     End Sub
 

@@ -318,7 +318,7 @@ Partial Friend Class cadastroCliente
 
         ' This runs before the type-specific fields are filled, so only the group for this type is
         ' visible and it receives focus.
-        PosicionaGrupBoxPessoa(Pessoa.Tipo)
+        PosicionaGroupBoxPessoa(Pessoa.Tipo)
 
         If Pessoa.Tipo = 1 Then
             If PessoaFisica.LocalizarCodigo(Pessoa.Codigo) Then
@@ -554,7 +554,7 @@ Partial Friend Class cadastroCliente
         txtProprietario.Text = ""
 
     End Sub
-    Private Sub PosicionaGrupBoxPessoa(ByVal pTipo As Integer)
+    Private Sub PosicionaGroupBoxPessoa(ByVal pTipo As Integer)
 
         If pTipo = 1 Then
             grpbPessoaJuridica.Visible = False

@@ -203,15 +203,15 @@ Public Class consultaCheq
     Private Sub txtCpfCnpj_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtCpfCnpj.Leave
         If txtCpfCnpj.Text.Length > 0 Then
             ' The unmasked digits are kept before the text is replaced by the masked form.
-            Dim lTemp As String = Me.txtCpfCnpj.Text
+            Dim lCpfCnpj As String = Me.txtCpfCnpj.Text
 
             If txtCpfCnpj.Text.Length = 11 Then
                 txtCpfCnpj.Text = fMascaraCPF(txtCpfCnpj.Text)
-                ConsultaCpfCnpj(lTemp)
+                ConsultaCpfCnpj(lCpfCnpj)
 
             ElseIf txtCpfCnpj.Text.Length = 14 Then
                 txtCpfCnpj.Text = fMascaraCNPJ(txtCpfCnpj.Text)
-                ConsultaCpfCnpj(lTemp)
+                ConsultaCpfCnpj(lCpfCnpj)
 
             Else
                 MessageBox.Show("O número digitado não um CPF ou CNPJ válido.", "CPF/CNPJ Inválido!", MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -224,17 +224,13 @@ Public Class consultaCheq
 #End Region
 
     Private Sub btnConsultaCpfCnpj_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnConsultaCpfCnpj.Click
-        Dim lTemp As String
-
         LimpaTela()
 
         ' Expects the masked text left by Leave: 14 characters for a CPF, 18 for a CNPJ.
         If txtCpfCnpj.Text.Length = 14 Then
-            lTemp = fDesmascaraCPF(txtCpfCnpj.Text)
-            ConsultaCpfCnpj(lTemp)
+            ConsultaCpfCnpj(fDesmascaraCPF(txtCpfCnpj.Text))
         ElseIf txtCpfCnpj.Text.Length = 18 Then
-            lTemp = fDesmascaraCNPJ(txtCpfCnpj.Text)
-            ConsultaCpfCnpj(lTemp)
+            ConsultaCpfCnpj(fDesmascaraCNPJ(txtCpfCnpj.Text))
         Else
             MessageBox.Show("O número digitado não um CPF ou CNPJ válido.", "CPF/CNPJ Inválido!", MessageBoxButtons.OK, MessageBoxIcon.Information)
             txtCpfCnpj.Focus()
@@ -243,14 +239,13 @@ Public Class consultaCheq
     End Sub
 
     Private Sub btnPesquisaNome_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPesquisaNome.Click
-        Dim Consulta_pessoa As New consulta_pessoa
-        Dim lTemp As String
+        Dim Pesquisa As New consulta_pessoa
 
         LimpaTela()
 
         'Passa para tela de pesquisa
-        Consulta_pessoa.ShowDialog()
-        Consulta_pessoa.Dispose()
+        Pesquisa.ShowDialog()
+        Pesquisa.Dispose()
 
         'O retorno será um integer com o codigo da Pessoa
         If Len(g_string) > 0 Then
@@ -262,14 +257,12 @@ Public Class consultaCheq
                 If Pessoa.Tipo = 1 Then
                     If PessoaFisica.LocalizarCodigo(lCodigo) = True Then
                         txtCpfCnpj.Text = fMascaraCPF(PessoaFisica.CPF)
-                        lTemp = PessoaFisica.CPF
-                        ConsultaCpfCnpj(lTemp)
+                        ConsultaCpfCnpj(PessoaFisica.CPF)
                     End If
                 Else
                     If PessoaJuridica.LocalizarCodigo(lCodigo) = True Then
                         txtCpfCnpj.Text = fMascaraCNPJ(PessoaJuridica.CNPJ)
-                        lTemp = PessoaJuridica.CNPJ
-                        ConsultaCpfCnpj(lTemp)
+                        ConsultaCpfCnpj(PessoaJuridica.CNPJ)
                     End If
                 End If
             End If

@@ -49,7 +49,7 @@ Module FuncoesDiversas
         'esta funcao abre a conexao e seta o provider correto 
         'de acordo com a existencia de conexao access ou sql server
         'retornando true caso a conexao seja bem sucedida
-        Dim lrestorno As Boolean = False
+        Dim lRetorno As Boolean = False
 
         Try
 
@@ -59,7 +59,7 @@ Module FuncoesDiversas
 
             Call gConn.Open()
 
-            lrestorno = True
+            lRetorno = True
 
         Catch
 
@@ -68,7 +68,7 @@ Module FuncoesDiversas
             MessageBox.Show(Err.Description, "Erro: OpenGConn", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
-        Return lrestorno
+        Return lRetorno
 
     End Function
 

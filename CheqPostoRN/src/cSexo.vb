@@ -1,6 +1,6 @@
 '==============================================================================
 'Nome da aplicação..: CHEQUE
-' Programa..........: cSexo.vb    (suírça de cBaseCadastro)
+' Programa..........: cSexo.vb    (herança de cBaseCadastro)
 ' Objetivo..........: 
 ' Data de Criacao...: 18/02/2025
 ' Última Alteração..: 18/02/2025
