@@ -270,7 +270,7 @@ Partial Friend Class cadastroCliente
 
         tabDados.SelectedIndex = 0
 
-        lCodigo = CInt(Val(CStr(Pessoa.Codigo)))
+        lCodigo = Pessoa.Codigo
         lTipoPessoa = Pessoa.Tipo
 
         txtCodigo.Text = CStr(Pessoa.Codigo)

@@ -109,7 +109,7 @@ Friend Class cadastro_usuario
         cmd_ok.Visible = True
         cmd_cancelar.Visible = True
 
-        txt_codigo.Text = CStr(1)
+        txt_codigo.Text = "1"
         If (Usuario.LocalizarUltimo = True) Then
             txt_codigo.Text = CStr(Usuario.Codigo + 1)
         End If
@@ -438,7 +438,7 @@ LocalErr:
         'Checa se há duplicidade no campo pelo evento
 
         If lOpcao = 1 And txt_nome.Text <> "" Then
-            If (Usuario.LocalizarNome(CStr(txt_nome.Text)) = True) Then
+            If (Usuario.LocalizarNome(txt_nome.Text) = True) Then
                 If MsgBox("Já existe usuário cadastrado com este nome." + vbLf + vbLf + "Deseja cadastrar assim mesmo?", MsgBoxStyle.Question + MsgBoxStyle.YesNo + MsgBoxStyle.DefaultButton2, "Duplicidade de Registro!") = MsgBoxResult.No Then
                     txt_nome.Focus()
                 End If

@@ -116,21 +116,19 @@ Module sgp_variaveis_globais
 
     Public Function ReadINI(ByRef Section As String, ByRef Key As String, ByRef FileName As String) As String
         Dim Result As String
-        Dim Sz As String
+        Dim Sz As Integer
 
         ' Buffer of 255 nulls; GetPrivateProfileString returns the number of characters copied,
         ' and Left cuts the unused nulls. A missing key gives "" (the default passed). Longer
         ' values are cut to fit the buffer.
         Result = New String(Chr(0), 255)
-        Sz = GetPrivateProfileString(Section, Key, CStr(""), Result, Len(Result), FileName)
-        Result = Left(Result, CInt(Sz))
+        Sz = GetPrivateProfileString(Section, Key, "", Result, Len(Result), FileName)
+        Result = Left(Result, Sz)
         ReadINI = Result
     End Function
 
     Public Sub WriteINI(ByRef Section As String, ByRef Key As String, ByRef Text As String, ByRef FileName As String)
-        Dim r As Integer
-
-        r = WritePrivateProfileString(Section, Key, Text, FileName)
+        Call WritePrivateProfileString(Section, Key, Text, FileName)
 
     End Sub
 
@@ -466,7 +464,7 @@ Module sgp_variaveis_globais
         Loop
         gValor = CStr(CShort(gCont - gSoma))
         If CDbl(gValor) = 0 Then
-            gValor = CStr(1)
+            gValor = "1"
         End If
         'fim do calculo
         gValor = VB6.Format(gValor, "00000")
@@ -1119,8 +1117,6 @@ ERRO:
     Public Function EnviaEmail(ByVal pRemetente As String, ByVal pDestinatario As String, _
                ByVal pTitulo As String, ByVal pMensagem As String, ByVal pArquivoAnexo As String) As Boolean
 
-        Dim rComando As Integer
-
         EnviaEmail = False
 
         ' The external program runs with Wait = True, so the file is deleted only after it exits.
@@ -1145,7 +1141,7 @@ ERRO:
 
         gArquivoTMP.Close()
 
-        rComando = Shell("C:\VB5\cEmail\cEmail.exe", AppWinStyle.NormalFocus, True)
+        Shell("C:\VB5\cEmail\cEmail.exe", AppWinStyle.NormalFocus, True)
 
         gArqTxt.DeleteFile(xArquivo, True)
 
@@ -1451,8 +1447,7 @@ ERRO:
 
     Public Sub DisableCtrlAltDel(ByRef bdisabled As Boolean)
 
-        Dim X As Integer
-        X = SystemParametersInfo(97, CInt(bdisabled), CStr(1), 0)
+        SystemParametersInfo(97, CInt(bdisabled), "1", 0)
 
     End Sub
 

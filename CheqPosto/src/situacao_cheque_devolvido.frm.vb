@@ -43,7 +43,7 @@ Partial Friend Class cadastro_situacao_cheque_devolvido
 		cmd_novo.Enabled = False
 		cmd_ok.Visible = True
 		cmd_cancelar.Visible = True
-		txt_codigo.Text = CStr(0)
+		txt_codigo.Text = "0"
 		If SituacaoChequeDevolvido.LocalizarUltimo = True Then
 			txt_codigo.Text = CStr(SituacaoChequeDevolvido.Codigo)
 		End If

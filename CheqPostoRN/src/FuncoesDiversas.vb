@@ -2,7 +2,6 @@ Option Strict Off
 Option Explicit On
 
 Imports System.Text
-Imports Scripting.TextStreamTypes
 Imports System.Security
 Imports System.Data.OleDb
 Imports System
@@ -253,11 +252,11 @@ Module FuncoesDiversas
 
                 If xString1 = "True" Then
 
-                    gSQL = gSQL & CStr(1) & xString2
+                    gSQL = gSQL & "1" & xString2
 
                 Else
 
-                    gSQL = gSQL & CStr(0) & xString2
+                    gSQL = gSQL & "0" & xString2
 
                 End If
 
@@ -747,14 +746,14 @@ Module FuncoesDiversas
 
 
     Public Function ReadINI(ByRef Section As String, ByRef Key As String, ByRef FileName As String) As String
-        Dim Text As String, lLen As String
+        Dim Text As String, lLen As Integer
 
         Text = New String(Microsoft.VisualBasic.vbNullChar, 255)
         ' The API returns the number of characters copied, without the closing null, and Left
         ' trims the padding. A missing key or file yields the empty default, so the result is "".
         ' The 255-character buffer holds at most 254 characters of value.
-        lLen = CStr(GetPrivateProfileString(Section, Key, "", Text, Len(Text), FileName))
-        Text = Microsoft.VisualBasic.Left(Text, CInt(lLen))
+        lLen = GetPrivateProfileString(Section, Key, "", Text, Len(Text), FileName)
+        Text = Microsoft.VisualBasic.Left(Text, lLen)
         ReadINI = Text
 
     End Function

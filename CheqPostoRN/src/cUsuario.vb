@@ -171,7 +171,7 @@ Public Class cUsuario
     Public Function LocalizarPrimeiro() As Boolean
 
         LocalizarPrimeiro = False
-        gSQL = PreparaSQL("WHERE Codigo > " & CStr(0), "ORDER BY Codigo ASC")
+        gSQL = PreparaSQL("WHERE Codigo > 0", "ORDER BY Codigo ASC")
         LocalizarPrimeiro = Localizar()
 
     End Function
@@ -193,7 +193,7 @@ Public Class cUsuario
     Public Function LocalizarUltimo() As Boolean
 
         LocalizarUltimo = False
-        gSQL = PreparaSQL("WHERE Codigo < " & CStr(9999), "ORDER BY Codigo DESC")
+        gSQL = PreparaSQL("WHERE Codigo < 9999", "ORDER BY Codigo DESC")
         LocalizarUltimo = Localizar()
 
     End Function
