@@ -9,7 +9,6 @@ Public Class BaseCadastro
     ''' </summary>
     Dim lOpcao As Short 'local Indicação de opção (inclusao,alteração,etc) BaseCadastro
     Dim lCodigo As Short 'guarda indice do registro mostrado
-    Dim lSQl As String 'local para string SQL
     Protected TabelaCadastro As CheqPostoRN.cBaseCadastro 'tabela de Codigo e Nome do cadastro
     Protected lNomeEntidade As String 'local para identificação do nome da tabela
     Protected lNomeEntidadeUsuario As String 'local para identificação do nome do form para o usuario

@@ -8,10 +8,6 @@ Partial Friend Class cadastroCliente
     Inherits System.Windows.Forms.Form
 	
 	Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
-		Dim ds As New DataSet
-		Dim dv As New DataView
-		
-		Dim i As Short
 	End Sub
 	
 	

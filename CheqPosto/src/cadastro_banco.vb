@@ -13,7 +13,6 @@ Friend Class cadastro_banco
 	''' Code of the record last shown or saved, used to return to it after Cancel or OK.
 	''' </summary>
 	Dim lCodigo As Short
-	Dim lSQl As String
 	Dim Banco As New CheqPostoRN.cBanco
 
 	Public Sub New()

@@ -10,7 +10,6 @@ Friend Class cadastro_programa
     ''' lOpcao is 0 while browsing, 1 while inserting and 2 while editing.
     ''' </summary>
     Private lOpcao As Short
-    Private lNomeMenu As String
     ''' <summary>
     ''' Key for LocalizarCodigo, Alterar and the delete check. It is set from the shown record or a
     ''' search result.

@@ -45,7 +45,6 @@ Friend Class consulta_programa
     Private Sub AtualizaGrid()
         On Error GoTo Trata_Erro
 
-        Dim dsDados As New DataSet
         Dim i As Short
         Dim dtDados As DataTable
         Dim lNome_Campo As String

@@ -13,7 +13,6 @@ Partial Friend Class frm_cadastro
     Private lFlagCadastro As Short
     Private lNomePrograma As String
     Private lFinalizaSGP As Boolean
-    Dim lNumero As Integer = 0, lNumero2 As Integer = 0
 
     Private Sub Finaliza()
 

@@ -14,7 +14,6 @@ Partial Friend Class cadastro_situacao_cheque_devolvido
 	''' whenever a record is displayed.
 	''' </summary>
 	Dim lCodigo As Short
-	Dim lSQl As String
 	
 	Private SituacaoChequeDevolvido As CheqPostoRN.cSituacaoChequeDevolvido = New CheqPostoRN.cSituacaoChequeDevolvido
 	

@@ -149,7 +149,7 @@ Public Class cPrograma
 	Public Function LocalizarCodigo(ByVal nNomenoDisco As String) As Boolean
 
 		Dim xFLocaliza As Boolean
-		Dim xFiltro, xTipoOrdem As String
+		Dim xFiltro As String
 
 		xFLocaliza = False
 		' Only the first match is loaded, because Localizar asks for TOP 1.
@@ -169,7 +169,7 @@ Public Class cPrograma
 	Public Function LocalizarAnterior() As Boolean
 
 		Dim xFLocaliza As Boolean
-		Dim xFiltro, xTipoOrdem As String
+		Dim xFiltro As String
 
 		xFLocaliza = False
 		' The key comes from the loaded row, so a record must be loaded first. The strict < with
@@ -191,7 +191,7 @@ Public Class cPrograma
 	Public Function LocalizarNome(ByVal nNome As String) As Boolean
 
 		Dim xFLocaliza As Boolean
-		Dim xFiltro, xTipoOrdem As String
+		Dim xFiltro As String
 
 		xFLocaliza = False
 		' The program's name is its name for the menu, as in LocalizarTipoNome.
@@ -211,7 +211,7 @@ Public Class cPrograma
 	Public Function LocalizarPrimeiro() As Boolean
 
 		Dim xFLocaliza As Boolean
-		Dim xFiltro, xTipoOrdem As String
+		Dim xFiltro As String
 
 		xFLocaliza = False
 		' The lower bound is a single space, so names that sort at or below a space are skipped.
@@ -231,7 +231,7 @@ Public Class cPrograma
 	Public Function LocalizarProximo() As Boolean
 
 		Dim xFLocaliza As Boolean
-		Dim xFiltro, xTipoOrdem As String
+		Dim xFiltro As String
 
 		xFLocaliza = False
 		' This is a strict comparison, so a second row with the same [Nome no Disco] as the loaded
@@ -252,7 +252,7 @@ Public Class cPrograma
 	Public Function LocalizarTipoNome(ByVal nTipo As String, ByVal nNomeMenu As String) As Boolean
 
 		Dim xFLocaliza As Boolean
-		Dim xFiltro, xTipoOrdem As String
+		Dim xFiltro As String
 
 		xFLocaliza = False
 		xFiltro = ""
@@ -274,7 +274,7 @@ Public Class cPrograma
 	Public Function LocalizarUltimo() As Boolean
 
 		Dim xFLocaliza As Boolean
-		Dim xFiltro, xTipoOrdem As String
+		Dim xFiltro As String
 
 		xFLocaliza = False
 		' Names that sort at or above this bound of twenty Z's are not reachable as the last row.
@@ -406,7 +406,6 @@ Public Class cPrograma
 	Public Function ProximoCodigo() As Short
 
 		Dim xFiltro As String
-		Dim xTipoOrdem As String
 		Dim xProximoCodigo As Short
 
 		xProximoCodigo = 1

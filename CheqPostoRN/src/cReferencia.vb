@@ -224,7 +224,7 @@ Public Class cReferencia
 	Public Function LocalizarCodigo(ByVal pCodigo As Integer, ByVal pOrdem As Short) As Boolean
 
 		Dim xFLocaliza As Boolean
-		Dim xFiltro, xTipoOrdem As String
+		Dim xFiltro As String
 
 		xFLocaliza = False
 		xFiltro = " WHERE Codigo = " & pCodigo
@@ -245,7 +245,7 @@ Public Class cReferencia
 	Public Function LocalizarNome(ByVal pCodigo As Integer, ByVal pNome As String) As Boolean
 
 		Dim xFLocaliza As Boolean
-		Dim xFiltro, xTipoOrdem As String
+		Dim xFiltro As String
 
 		xFLocaliza = False
 		xFiltro = " WHERE Codigo = " & pCodigo
@@ -265,7 +265,7 @@ Public Class cReferencia
 	Public Function LocalizarUltimo(ByVal pCodigo As Integer) As Boolean
 
 		Dim xFLocaliza As Boolean
-		Dim xFiltro, xTipoOrdem As String
+		Dim xFiltro As String
 
 		xFLocaliza = False
 		xFiltro = " WHERE Codigo = " & pCodigo
