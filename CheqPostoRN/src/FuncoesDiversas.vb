@@ -660,14 +660,14 @@ Module FuncoesDiversas
                 ' depend on the separator's position. For example, "0000000012,5000" becomes
                 ' "0000000012.5000". The pattern has no grouping, so the only comma is the decimal
                 ' one.
-                sbAux.Append(VB6.Format(CDec(xString1), "0000000000.0000;-000000000.0000").ToString)
+                sbAux.Append(VB6.Format(CDec(xString1), "0000000000.0000;-000000000.0000"))
                 sbAux.Replace(",", ".")
                 sbSQL.Append(sbAux.ToString)
                 sbSQL.Append(xString2)
 
             ElseIf xDelimitador = 2 Then
 
-                sbAux.Append(VB6.Format(CDec(xString2), "0000000000.0000;-000000000.0000").ToString)
+                sbAux.Append(VB6.Format(CDec(xString2), "0000000000.0000;-000000000.0000"))
                 sbAux.Replace(",", ".")
                 sbSQL.Append(xString1)
                 sbSQL.Append(sbAux.ToString)
@@ -679,14 +679,14 @@ Module FuncoesDiversas
 
             If xDelimitador = 1 Then
 
-                sbAux.Append(VB6.Format(CDec(xString1), "0000000000.0000;-000000000.0000").ToString)
+                sbAux.Append(VB6.Format(CDec(xString1), "0000000000.0000;-000000000.0000"))
                 sbAux.Replace(",", ".")
                 sbSQL.Append(sbAux.ToString)
                 sbSQL.Append(xString2)
 
             ElseIf xDelimitador = 2 Then
 
-                sbAux.Append(VB6.Format(CDec(xString2), "0000000000.0000;-000000000.0000").ToString)
+                sbAux.Append(VB6.Format(CDec(xString2), "0000000000.0000;-000000000.0000"))
                 sbAux.Replace(",", ".")
                 sbSQL.Append(xString1)
                 sbSQL.Append(sbAux.ToString)
