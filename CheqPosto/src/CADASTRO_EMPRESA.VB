@@ -284,7 +284,7 @@ Friend Class cadastro_empresa
 			End If
 			
 			lOpcao = 0
-			Empresa.LocalizarCodigo((lCodigo))
+			Empresa.LocalizarCodigo(lCodigo)
 			cmd_novo.Focus()
 		End If
 		Exit Sub

@@ -160,7 +160,7 @@ Public Class cUsuario
     Public Function LocalizarNome(ByVal nNome As String) As Boolean
 
         LocalizarNome = False
-        gSQL = PreparaSQL("WHERE Nome = " & preparaTexto((nNome)), "")
+        gSQL = PreparaSQL("WHERE Nome = " & preparaTexto(nNome), "")
         LocalizarNome = Localizar()
 
     End Function
@@ -365,7 +365,7 @@ Public Class cUsuario
         Localizar = False
 
         Try
-            If AtualizaRecordset(CInt(1)) = True Then
+            If AtualizaRecordset(1) = True Then
                 Localizar = True         'Success, a record was found!
                 Call AtribuiValor()
             End If
